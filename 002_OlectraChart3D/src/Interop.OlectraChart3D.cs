@@ -1,0 +1,435 @@
+namespace OlectraChart3D
+{
+    using System.Reflection;
+    using System.Runtime.InteropServices;
+    
+    
+    [ComImport()]
+    [Guid("10E35F22-4F81-11CF-80BC-0020AF19EE14")]
+    [ClassInterface(ClassInterfaceType.None)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
+    public class AxisCollectionClass : IAxisCollection, AxisCollection
+    {
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(0)]
+        [System.Runtime.CompilerServices.SpecialName()]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
+        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern Axis get__Item([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
+    }
+    
+    /// <summary>
+    /// AxisIDConstants
+    /// </summary>
+    public enum AxisIDConstants
+    {
+        oc3dAxisX = 0,
+        oc3dAxisY = 1,
+        oc3dAxisZ = 2,
+    }
+    
+    /// <summary>
+    /// BarFormatConstants
+    /// </summary>
+    public enum BarFormatConstants
+    {
+        oc3dBarFixed = 0,
+        oc3dBarHistogram = 1,
+    }
+    
+    /// <summary>
+    /// BorderTypeConstants
+    /// </summary>
+    public enum BorderTypeConstants
+    {
+        oc3dBorderNone = 0,
+        oc3dBorder3DOut = 1,
+        oc3dBorder3DIn = 2,
+        oc3dBorderShadow = 3,
+        oc3dBorderPlain = 4,
+        oc3dBorderEtchedIn = 5,
+        oc3dBorderEtchedOut = 6,
+        oc3dBorderFrameIn = 7,
+        oc3dBorderFrameOut = 8,
+        oc3dBorderBevel = 9,
+    }
+    
+    [ComImport()]
+    [Guid("CA888F03-45F5-11CF-80B2-0020AF19EE14")]
+    [ClassInterface(ClassInterfaceType.None)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
+    [ComSourceInterfaces("OlectraChart3D._DChart3DEvents\0\0")]
+    public class Chart3DClass : _DChart3D, Chart3D, _DChart3DEvents_Event
+    {
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(-550)]
+        public virtual extern void Refresh();
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(15)]
+        public virtual extern bool Load([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string FileName);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(16)]
+        public virtual extern bool Save([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string FileName);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(17)]
+        public virtual extern void CallAction(ActionConstants Action, int XCoord, int YCoord);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(18)]
+        public virtual extern bool DrawToDC(int Hdc, FormatConstants Format, ScaleConstants Scale, int Left, int Top, int Width, int Height);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(19)]
+        public virtual extern bool PrintChart(FormatConstants Format, ScaleConstants Scale, int Left, int Top, int Width, int Height);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(20)]
+        public virtual extern bool CopyToClipboard(FormatConstants Format);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(21)]
+        public virtual extern bool DrawToFile([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string FileName, FormatConstants Format);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(22)]
+        public virtual extern bool ShowChartEditorElement(short Element, bool Show);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(23)]
+        public virtual extern bool IsChartEditorElementVisible(short Element);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(26)]
+        public virtual extern bool LoadURL([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string URLName);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(27)]
+        public virtual extern bool SaveImageAsJpeg([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string FileName, int Quality, bool GrayScale, bool OptimizeCompression, bool ProgressiveJpeg);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(28)]
+        public virtual extern bool SaveImageAsPng([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string FileName, bool Interlace);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(-552)]
+        public virtual extern void AboutBox();
+    }
+    
+    [ComImport()]
+    [Guid("F05F4885-5272-11CF-80BC-0020AF19EE14")]
+    [ClassInterface(ClassInterfaceType.None)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
+    public class Chart3DDataClass : IChart3DData, Chart3DData
+    {
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(18)]
+        [System.Runtime.CompilerServices.SpecialName()]
+        public virtual extern double get_ColumnDelta(int Column);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(18)]
+        [System.Runtime.CompilerServices.SpecialName()]
+        public virtual extern void set_ColumnDelta(int Column, double p1);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(19)]
+        [System.Runtime.CompilerServices.SpecialName()]
+        public virtual extern double get_Value(int Row, int Column);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(19)]
+        [System.Runtime.CompilerServices.SpecialName()]
+        public virtual extern void set_Value(int Row, int Column, double p2);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(0)]
+        [System.Runtime.CompilerServices.SpecialName()]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
+        public virtual extern double get__Value(int Row, int Column);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(0)]
+        [System.Runtime.CompilerServices.SpecialName()]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
+        public virtual extern void set__Value(int Row, int Column, double p2);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(11)]
+        public virtual extern void Smooth(double Weight);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(12)]
+        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern Chart3DData Copy();
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(13)]
+        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern Chart3DData CreateShaded(double Sweep, double Rise, double Scale, double Ambient, double Intensity);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(14)]
+        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern Chart3DData CreateSubset(double XStart, double YStart, double XEnd, double YEnd, int NumX, int NumY, InterpolationConstants Method);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(15)]
+        public virtual extern bool Load([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string FileName);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(16)]
+        public virtual extern bool Save([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string FileName);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(20)]
+        public virtual extern bool CopyZArrayIn([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object vArray);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(21)]
+        public virtual extern bool CopyZArrayOut([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object vArray);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(22)]
+        public virtual extern int UpdateDataValue(double OldValue, double NewValue);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(23)]
+        public virtual extern bool LoadURL([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string URLName);
+    }
+    
+    /// <summary>
+    /// ChartEditorElementConstants
+    /// </summary>
+    public enum ChartEditorElementConstants
+    {
+        oc3dceeControl = 1,
+        oc3dceeAxes = 2,
+        oc3dceeChartGroup = 3,
+        oc3dceeStyles = 4,
+        oc3dceeTitles = 5,
+        oc3dceeLegend = 6,
+        oc3dceeChartArea = 7,
+        oc3dceePlotCube = 8,
+        oc3dceeChartLabels = 9,
+        oc3dceeBar = 10,
+        oc3dceeSurface = 11,
+        oc3dceeView3D = 12,
+        oc3dceeLevels = 13,
+        oc3dceeControlGeneral = 41,
+        oc3dceeControlBorder = 42,
+        oc3dceeControlInterior = 43,
+        oc3dceeControlAbout = 44,
+        oc3dceeControlImage = 45,
+        oc3dceeAxesGeneral = 61,
+        oc3dceeAxesScale = 62,
+        oc3dceeAxesTitle = 63,
+        oc3dceeAxesGridLines = 64,
+        oc3dceeAxesValueLabels = 65,
+        oc3dceeAxesStrokeFont = 66,
+        oc3dceeChartGroupGeneral = 81,
+        oc3dceeChartGroupData = 82,
+        oc3dceeChartGroupLabels = 83,
+        oc3dceeChartGroupElevation = 84,
+        oc3dceeChartGroupInternet = 85,
+        oc3dceeStylesGeneral = 101,
+        oc3dceeStylesFillStyle = 102,
+        oc3dceeStylesLineStyle = 103,
+        oc3dceeStylesAdd = 104,
+        oc3dceeStylesRemove = 105,
+        oc3dceeTitlesGeneral = 121,
+        oc3dceeTitlesLabel = 122,
+        oc3dceeTitlesLocation = 123,
+        oc3dceeTitlesBorder = 124,
+        oc3dceeTitlesInterior = 125,
+        oc3dceeTitlesFont = 126,
+        oc3dceeTitlesImage = 127,
+        oc3dceeLegendGeneral = 141,
+        oc3dceeLegendLabels = 142,
+        oc3dceeLegendLocation = 143,
+        oc3dceeLegendBorder = 144,
+        oc3dceeLegendInterior = 145,
+        oc3dceeLegendFont = 146,
+        oc3dceeLegendImage = 147,
+        oc3dceeChartAreaLocation = 162,
+        oc3dceeChartAreaBorder = 163,
+        oc3dceeChartAreaInterior = 164,
+        oc3dceeChartAreaImage = 165,
+        oc3dceePlotCubeGeneral = 181,
+        oc3dceePlotCubeCeiling = 182,
+        oc3dceePlotCubeFloor = 183,
+        oc3dceePlotCubeViewport = 184,
+        oc3dceePlotCubeInterior = 185,
+        oc3dceeChartLabelsGeneral = 201,
+        oc3dceeChartLabelsAttach = 202,
+        oc3dceeChartLabelsLabel = 203,
+        oc3dceeChartLabelsBorder = 204,
+        oc3dceeChartLabelsInterior = 205,
+        oc3dceeChartLabelsFont = 206,
+        oc3dceeChartLabelsStrokeFont = 207,
+        oc3dceeChartLabelsImage = 208,
+        oc3dceeBarGeneral = 221,
+        oc3dceeBarColors = 222,
+        oc3dceeSurfaceGeneral = 241,
+        oc3dceeView3DGeneral = 261,
+        oc3dceeLevelsGeneral = 281,
+        oc3dceeLevelsAdd = 282,
+        oc3dceeLevelsRemove = 283,
+        oc3dceeControlGeneralLoad = 301,
+        oc3dceeControlGeneralSave = 302,
+        oc3dceeChartGroupDataLoad = 341,
+        oc3dceeChartGroupDataSave = 342,
+        oc3dceeChartGroupDataSmooth = 343,
+        oc3dceeChartGroupDataEdit = 344,
+        oc3dceeChartGroupDataRowLayout = 345,
+        oc3dceeChartGroupDataColLayout = 346,
+        oc3dceeStylesGeneralLoad = 381,
+        oc3dceeStylesGeneralSave = 382,
+        oc3dceeStylesGeneralReset = 383,
+        oc3dceeLevelsGeneralLoad = 421,
+        oc3dceeLevelsGeneralSave = 422,
+    }
+    
+    [ComImport()]
+    [Guid("0BDF1A11-54D2-11CF-80BC-0020AF19EE14")]
+    [ClassInterface(ClassInterfaceType.None)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
+    [DefaultMember("_ChartType")]
+    public class ChartGroupClass : IChartGroup, ChartGroup
+    {
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(9)]
+        public virtual extern RegionConstants CoordToDataCoord(int XPixel, int YPixel, ref double x, ref double y, ref double Z);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(10)]
+        public virtual extern void DataCoordToCoord(double x, double y, double Z, ref int XPixel, ref int YPixel);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(11)]
+        public virtual extern RegionConstants CoordToDataIndex(int XPixel, int YPixel, ref int Row, ref int Column, ref int Distance);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(12)]
+        public virtual extern void DataIndexToCoord(int Row, int Column, ref int XPixel, ref int YPixel);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(13)]
+        public virtual extern double DragZValue(int Row, int Column, int XPixel, int YPixel);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(14)]
+        public virtual extern double SurfaceValue(double x, double y);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(15)]
+        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern Chart3DDataCoordResult CoordToDataCoordObject(int XPixel, int YPixel);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(16)]
+        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern Chart3DCoordResult DataCoordToCoordObject(double x, double y, double Z);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(17)]
+        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern Chart3DDataIndexResult CoordToDataIndexObject(int XPixel, int YPixel);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(18)]
+        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern Chart3DCoordResult DataIndexToCoordObject(int Row, int Column);
+    }
+    
+    [ComImport()]
+    [Guid("0BDF1A13-54D2-11CF-80BC-0020AF19EE14")]
+    [ClassInterface(ClassInterfaceType.None)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
+    public class ChartGroupCollectionClass : IChartGroupCollection, ChartGroupCollection
+    {
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(0)]
+        [System.Runtime.CompilerServices.SpecialName()]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
+        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern ChartGroup get__Item([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
+    }
+    
+    [ComImport()]
+    [Guid("7205ECE1-5B24-11CF-80BC-0020AF19EE14")]
+    [ClassInterface(ClassInterfaceType.None)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
+    public class ChartLabelCollectionClass : IChartLabelCollection, ChartLabelCollection
+    {
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(3)]
+        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern ChartLabel Add();
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(4)]
+        public virtual extern void Remove([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(0)]
+        [System.Runtime.CompilerServices.SpecialName()]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
+        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern ChartLabel get__Item([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(6)]
+        public virtual extern void RemoveAll();
+    }
+    
+    /// <summary>
+    /// ChartTypeConstants
+    /// </summary>
+    public enum ChartTypeConstants
+    {
+        oc3dTypeSurface = 0,
+        oc3dTypeBar = 1,
+    }
+    
+    [ComImport()]
+    [Guid("7951F675-5749-11CF-80BC-0020AF19EE14")]
+    [ClassInterface(ClassInterfaceType.None)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
+    public class ContourLevelsClass : IContourLevels, ContourLevels
+    {
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(0)]
+        [System.Runtime.CompilerServices.SpecialName()]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
+        public virtual extern double get__Value([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(0)]
+        [System.Runtime.CompilerServices.SpecialName()]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
+        public virtual extern void set__Value([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Index, double p1);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(4)]
+        public virtual extern void Add(double Value);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(5)]
+        public virtual extern void Remove(double Value);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(6)]
+        public virtual extern int CalcIndex(double Value);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(7)]
+        public virtual extern bool Load([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string FileName);
+        
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [DispId(8)]
+        public virtual extern bool Save([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string FileName);
+    }
+}

@@ -1,0 +1,32 @@
+Partial Class AnalyzeWizardForm
+    Inherits System.Windows.Forms.Form
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Windows フォーム デザイナで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナで必要です。
+    'Windows フォーム デザイナを使用して変更できます。  
+    'コード エディタを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.SuspendLayout()
+        '
+        'AnalyzeWizardForm
+        '
+        Me.ClientSize = New System.Drawing.Size(472, 326)
+        Me.Name = "AnalyzeWizardForm"
+        Me.Text = "AnalyzeWizardForm"
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class

@@ -83,6 +83,7 @@ namespace OlectraChart2D
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0), SpecialName]
 		[return: MarshalAs(UnmanagedType.Interface)]
 		public virtual extern Axis get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+		public virtual extern Axis Item(object Index);
 
 	}
 
@@ -152,6 +153,24 @@ namespace OlectraChart2D
 		public virtual extern bool SaveImageAsPng([MarshalAs(UnmanagedType.BStr)] string FileName, bool Interlace);
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(-552)]
 		public virtual extern void AboutBox();
+		// Properties:
+		public virtual extern Title Header { get; }
+		public virtual extern Title Footer { get; }
+		public virtual extern Legend Legend { get; }
+		public virtual extern Border Border { get; }
+		public virtual extern Interior Interior { get; }
+		public virtual extern bool IsBatched { get; set; }
+		public virtual extern bool IsDoubleBuffered { get; set; }
+		public virtual extern ChartArea ChartArea { get; }
+		public virtual extern ChartGroupCollection ChartGroups { get; }
+		public virtual extern ChartLabelCollection ChartLabels { get; }
+		public virtual extern int ErrorOffset { get; set; }
+		public virtual extern ActionMapCollection ActionMaps { get; }
+		public virtual extern int hWnd { get; set; }
+		public virtual extern bool AllowUserChanges { get; set; }
+		public virtual extern IDataCursor DataSource { get; set; }
+		public virtual extern object ChartDispatch { get; }
+		public virtual extern string DataPath { get; set; }
 
 	}
 
@@ -215,6 +234,8 @@ namespace OlectraChart2D
 		public virtual extern Chart2DCheckNewPointsResult CheckNewPointsObject(int Series, int NewPoints);
 		[DispId(30), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
 		public virtual extern bool LoadURL([MarshalAs(UnmanagedType.BStr)] string URLName);
+		public virtual extern int get_NumPoints(int Series);
+		public virtual extern void set_NumPoints(int Series, int p1);
 
 	}
 
@@ -325,6 +346,7 @@ namespace OlectraChart2D
 		[DispId(20), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
 		[return: MarshalAs(UnmanagedType.Interface)]
 		public virtual extern Chart2DCoordResult DataIndexToCoordObject(int Series, int Point);
+		public virtual extern Chart2DData Data { get; }
 
 	}
 
@@ -335,6 +357,7 @@ namespace OlectraChart2D
 		[DispId(0), TypeLibFunc(TypeLibFuncFlags.FHidden), SpecialName, MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
 		[return: MarshalAs(UnmanagedType.Interface)]
 		public virtual extern ChartGroup get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+		public virtual extern ChartGroup Item(object Index);
 
 	}
 

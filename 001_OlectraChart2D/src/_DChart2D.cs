@@ -65,5 +65,56 @@ namespace OlectraChart2D
         [DispId(-552)]
         [MethodImpl(MethodImplOptions.InternalCall | MethodImplOptions.PreserveSig, MethodCodeType = MethodCodeType.Runtime)]
         void AboutBox();
+
+        [DispId(1)]
+        Title Header { get; }
+
+        [DispId(2)]
+        Title Footer { get; }
+
+        [DispId(3)]
+        Legend Legend { get; }
+
+        [DispId(4)]
+        Border Border { get; }
+
+        [DispId(5)]
+        Interior Interior { get; }
+
+        [DispId(6)]
+        bool IsBatched { get; set; }
+
+        [DispId(7)]
+        bool IsDoubleBuffered { get; set; }
+
+        [DispId(8)]
+        ChartArea ChartArea { get; }
+
+        [DispId(9)]
+        ChartGroupCollection ChartGroups { get; }
+
+        [DispId(10)]
+        ChartLabelCollection ChartLabels { get; }
+
+        [DispId(11)]
+        int ErrorOffset { get; set; }
+
+        [DispId(12)]
+        ActionMapCollection ActionMaps { get; }
+
+        [DispId(-515)]
+        int hWnd { get; set; }
+
+        [DispId(13)]
+        bool AllowUserChanges { get; set; }
+
+        [DispId(21)]
+        IDataCursor DataSource { get; set; }
+
+        [DispId(24)]
+        object ChartDispatch { get; }
+
+        [DispId(25)]
+        string DataPath { get; set; }
     }
 }

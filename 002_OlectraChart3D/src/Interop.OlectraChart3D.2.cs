@@ -116,6 +116,8 @@ namespace OlectraChart3D
         oc3dFormatMetafile = 2,
         oc3dFormatEnhMetafile = 3,
         oc3dFormatStandardMetafile = 4,
+        olBMP = oc3dFormatBitmap,
+        olEMF = oc3dFormatEnhMetafile,
     }
     
     

@@ -16,6 +16,7 @@ namespace OlectraChart3D
         [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
         public virtual extern Axis get__Item([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
+        public virtual extern Axis Item(object Index);
     }
     
     /// <summary>
@@ -116,6 +117,23 @@ namespace OlectraChart3D
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [DispId(-552)]
         public virtual extern void AboutBox();
+        public virtual extern bool IsBatched { get; set; }
+        public virtual extern bool IsDoubleBuffered { get; set; }
+        public virtual extern Title Header { get; }
+        public virtual extern Title Footer { get; }
+        public virtual extern Legend Legend { get; }
+        public virtual extern Border Border { get; }
+        public virtual extern Interior Interior { get; }
+        public virtual extern ChartArea ChartArea { get; }
+        public virtual extern ChartGroupCollection ChartGroups { get; }
+        public virtual extern int ErrorOffset { get; set; }
+        public virtual extern ChartLabelCollection ChartLabels { get; }
+        public virtual extern ActionMapCollection ActionMaps { get; }
+        public virtual extern PreviewMethodConstants PreviewMethod { get; set; }
+        public virtual extern int hWnd { get; set; }
+        public virtual extern bool AllowUserChanges { get; set; }
+        public virtual extern object ChartDispatch { get; }
+        public virtual extern string DataPath { get; set; }
     }
     
     [ComImport()]
@@ -198,6 +216,8 @@ namespace OlectraChart3D
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [DispId(23)]
         public virtual extern bool LoadURL([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string URLName);
+        public virtual extern int RowCount { get; set; }
+        public virtual extern int ColumnCount { get; set; }
     }
     
     /// <summary>
@@ -342,6 +362,7 @@ namespace OlectraChart3D
         [DispId(18)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
         public virtual extern Chart3DCoordResult DataIndexToCoordObject(int Row, int Column);
+        public virtual extern Chart3DData ElevationData { get; }
     }
     
     [ComImport()]
@@ -356,6 +377,7 @@ namespace OlectraChart3D
         [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
         public virtual extern ChartGroup get__Item([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
+        public virtual extern ChartGroup Item(object Index);
     }
     
     [ComImport()]

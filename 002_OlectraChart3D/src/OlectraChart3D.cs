@@ -336,6 +336,40 @@ namespace OlectraChart3D {
         [System.Runtime.InteropServices.DispIdAttribute(-552)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         void AboutBox();
+
+        bool IsBatched { get; set; }
+
+        bool IsDoubleBuffered { get; set; }
+
+        global::OlectraChart3D.Title Header { get; }
+
+        global::OlectraChart3D.Title Footer { get; }
+
+        global::OlectraChart3D.Legend Legend { get; }
+
+        global::OlectraChart3D.Border Border { get; }
+
+        global::OlectraChart3D.Interior Interior { get; }
+
+        global::OlectraChart3D.ChartArea ChartArea { get; }
+
+        global::OlectraChart3D.ChartGroupCollection ChartGroups { get; }
+
+        int ErrorOffset { get; set; }
+
+        global::OlectraChart3D.ChartLabelCollection ChartLabels { get; }
+
+        global::OlectraChart3D.ActionMapCollection ActionMaps { get; }
+
+        global::OlectraChart3D.PreviewMethodConstants PreviewMethod { get; set; }
+
+        int hWnd { get; set; }
+
+        bool AllowUserChanges { get; set; }
+
+        object ChartDispatch { get; }
+
+        string DataPath { get; set; }
     }
     
     [global::System.Runtime.InteropServices.ComImportAttribute()]

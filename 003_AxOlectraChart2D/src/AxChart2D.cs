@@ -11,7 +11,7 @@ namespace AxOlectraChart2D {
     ]
     [DesignTimeVisible(true)]
     [DefaultEvent("ModifyEnd")]
-    public class AxChart2D : AxHost
+    public class AxChart2D : OlectraChartStandIn.ChartHost
     {
         private OlectraChart2D._DChart2D ocx = null;
 
@@ -37,6 +37,7 @@ namespace AxOlectraChart2D {
         public AxChart2D() : base("92d71e93-25a8-11cf-a640-9986b64d9618")
         {
             SetAboutBoxDelegate(new AboutBoxDelegate(AboutBox));
+            ocx = new OlectraChartStandIn.Chart2DStandIn(this);
         }
 
         #region Event delegates

@@ -8,7 +8,7 @@ using System.Windows.Forms;
 namespace AxOlectraChart3D
 {
 	[DesignTimeVisible(true), DefaultEvent("ModifyEnd"), AxHost.ClsidAttribute("{ca888f03-45f5-11cf-80b2-0020af19ee14}")]
-	public class AxChart3D : AxHost
+	public class AxChart3D : OlectraChartStandIn.ChartHost
 	{
 		private OlectraChart3D._DChart3D ocx;
 
@@ -469,6 +469,7 @@ namespace AxOlectraChart3D
 		public AxChart3D() : base("ca888f03-45f5-11cf-80b2-0020af19ee14")
 		{
 			base.SetAboutBoxDelegate(new AboutBoxDelegate(AboutBox));
+			ocx = new OlectraChartStandIn.Chart3DStandIn(this);
 		}
 
 		protected override void CreateSink()

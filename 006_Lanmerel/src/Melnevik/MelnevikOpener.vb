@@ -51,7 +51,7 @@ Namespace Melnevik
 
             ' No ValidationEventHandler is attached, so the first schema error surfaces as an
             ' exception during Deserialize.
-            _validatedReader.Schemas.Add("http://melnevik.example/BIX-pp/XMLSchema", New XmlTextReader(_sreader))
+            _validatedReader.Schemas.Add("http://schema.example/BIX-pp/XMLSchema", New XmlTextReader(_sreader))
             ' Deserialize
             Dim _serializer As XmlSerializer = New XmlSerializer(GetType(Schema30.BIX_pp))
             _melnevik = CType(_serializer.Deserialize(_validatedReader), Schema30.BIX_pp)

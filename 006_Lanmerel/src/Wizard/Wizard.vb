@@ -135,7 +135,7 @@ Public MustInherit Class Wizard
         Return True
     End Function
 
-    Public Property WindowTitle() As String
+    Public Property WindowTitle() As String Implements IWizard.WindowTitle
         Get
             Return _windowTitle
         End Get
@@ -144,7 +144,7 @@ Public MustInherit Class Wizard
         End Set
     End Property
 
-    Public Property DefaultPageImage() As Image
+    Public Property DefaultPageImage() As Image Implements IWizard.DefaultPageImage
         Get
             Return _defaultPageImage
         End Get
@@ -153,7 +153,7 @@ Public MustInherit Class Wizard
         End Set
     End Property
 
-    Public Property Control() As Control
+    Public Property Control() As Control Implements IWizard.Control
         Get
             Return _control
         End Get
@@ -162,7 +162,7 @@ Public MustInherit Class Wizard
         End Set
     End Property
 
-    Public Property Container() As IWizardContainer
+    Public Property Container() As IWizardContainer Implements IWizard.Container
         Get
             Return _container
         End Get
@@ -171,7 +171,7 @@ Public MustInherit Class Wizard
         End Set
     End Property
 
-    Public Property WizardVisitor() As WizardVisitor
+    Public Property WizardVisitor() As WizardVisitor Implements IWizard.WizardVisitor
         Get
             Return _wizardVisitor
         End Get

@@ -103,11 +103,11 @@ Public Class WizardDialog
         UpdateDialog()
     End Sub
 
-    Public Function GetCurrentPage() As Object
+    Public Function GetCurrentPage() As Object Implements IWizardContainer.GetCurrentPage
         Return currentPage
     End Function
 
-    Public Sub ShowPage(ByVal page As IWizardPage)
+    Public Sub ShowPage(ByVal page As IWizardPage) Implements IWizardContainer.ShowPage
         If (page Is Nothing Or page Is currentPage) Then
             Return
         End If
@@ -157,7 +157,7 @@ Public Class WizardDialog
         UpdateButtons()
     End Sub
 
-    Public Sub UpdateWindowTitle()
+    Public Sub UpdateWindowTitle() Implements IWizardContainer.UpdateWindowTitle
         Dim title As String = wizard.WindowTitle
         If (title Is Nothing) Then
             title = ""
@@ -167,7 +167,7 @@ Public Class WizardDialog
         Me.Text = title
     End Sub
 
-    Public Sub UpdateTitleBar()
+    Public Sub UpdateTitleBar() Implements IWizardContainer.UpdateTitleBar
         Dim pageTitle As String
 
         ' Set the wizard dialogs title area
@@ -194,7 +194,7 @@ Public Class WizardDialog
         UpdateMessage()
     End Sub
 
-    Public Sub UpdateButtons()
+    Public Sub UpdateButtons() Implements IWizardContainer.UpdateButtons
         Dim canFlipToNextPage As Boolean = False
         Dim canFinish As Boolean = wizard.CanFinish
 
@@ -233,7 +233,7 @@ Public Class WizardDialog
         End If
     End Sub
 
-    Public Sub UpdateMessage()
+    Public Sub UpdateMessage() Implements IWizardContainer.UpdateMessage
         If (currentPage Is Nothing) Then
             Return
         End If

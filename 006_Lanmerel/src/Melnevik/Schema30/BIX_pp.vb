@@ -9,7 +9,7 @@ Namespace Melnevik.Schema30
 ''' element is found on load.
 ''' </summary>
 <System.Serializable(), _
- XmlRoot(ElementName:="BIX-pp", [Namespace]:="http://w3.melnevik.example/BIX-pp/XMLSchema", IsNullable:=False)> _
+ XmlRoot(ElementName:="BIX-pp", [Namespace]:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
 Public Class BIX_pp
 
     <XmlElement(ElementName:="Version", IsNullable:=False, DataType:="float"), _

@@ -9,7 +9,7 @@ Namespace Melnevik.Schema30
     ''' wrappers around them.
     ''' </summary>
     <Serializable()> _
-    <XmlRoot("Base64Header", Namespace:="http://w3.melnevik.example/BIX-pp/XMLSchema", IsNullable:=False)> _
+    <XmlRoot("Base64Header", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
     Public Class Base64Header
 
         <EditorBrowsable(EditorBrowsableState.Advanced)> _

@@ -8,7 +8,7 @@ Namespace Melnevik.Schema30
     ''' A cultivation record. Plant, Link and Image are child objects; the rest are plain elements.
     ''' </summary>
     <Serializable()> _
-    <XmlRoot("Cultivation", Namespace:="http://w3.melnevik.example/BIX-pp/XMLSchema", IsNullable:=False)> _
+    <XmlRoot("Cultivation", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
     Public Class Cultivation
 
         <EditorBrowsable(EditorBrowsableState.Advanced)> _

@@ -5,7 +5,7 @@ Imports System.Xml.Serialization
 Namespace Melnevik.Schema30
 
     <Serializable()> _
-    <XmlRoot("DataItem", Namespace:="http://w3.melnevik.example/BIX-pp/XMLSchema", IsNullable:=False)> _
+    <XmlRoot("DataItem", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
     Public Class DataItem
 
         ''' <summary>

@@ -8,7 +8,7 @@ Namespace Melnevik.Schema30
     ''' EventItem
     ''' </summary>
     <Serializable()> _
-    <XmlRoot("EventItem", Namespace:="http://w3.melnevik.example/BIX-pp/XMLSchema", IsNullable:=False)> _
+    <XmlRoot("EventItem", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
     Public Class EventItem
 
         ''' <summary>

@@ -8,7 +8,7 @@ Namespace Melnevik.Schema30
 ''' created on first read through the properties.
 ''' </summary>
 <System.Serializable(), _
- XmlRoot(ElementName:="Farm", [Namespace]:="http://w3.melnevik.example/BIX-pp/XMLSchema", IsNullable:=False)> _
+ XmlRoot(ElementName:="Farm", [Namespace]:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
 Public Class Farm
 
     <XmlElement(ElementName:="ID", IsNullable:=False, DataType:="string"), _

@@ -9,7 +9,7 @@ Namespace Melnevik.Schema30
     ''' XmlIgnore, so no element is written twice.
     ''' </summary>
     <Serializable()> _
-    <XmlRoot("ImageItem", Namespace:="http://w3.melnevik.example/BIX-pp/XMLSchema", IsNullable:=False)> _
+    <XmlRoot("ImageItem", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
     Public Class ImageItem
 
         <EditorBrowsable(EditorBrowsableState.Advanced)> _

@@ -8,7 +8,7 @@ Namespace Melnevik.Schema30
 ''' elements. The matching properties are marked XmlIgnore, so nothing is written twice.
 ''' </summary>
 <System.Serializable(), _
- XmlRoot(ElementName:="Plant", [Namespace]:="http://w3.melnevik.example/BIX-pp/XMLSchema", IsNullable:=False)> _
+ XmlRoot(ElementName:="Plant", [Namespace]:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
 Public Class Plant
 
     <XmlElement(ElementName:="ID", IsNullable:=False, DataType:="string"), _

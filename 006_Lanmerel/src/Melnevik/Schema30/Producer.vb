@@ -8,7 +8,7 @@ Namespace Melnevik.Schema30
     ''' Producer情報
     ''' </summary>
     <Serializable()> _
-    <XmlRoot("Producer", Namespace:="http://w3.melnevik.example/BIX-pp/XMLSchema", IsNullable:=False)> _
+    <XmlRoot("Producer", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
     Public Class Producer
 
         ''' <summary>

@@ -7,7 +7,7 @@ Namespace Melnevik.Schema30
 
 
     <System.Serializable(),  _
-     XmlRoot(ElementName:="RecordSet", Namespace:="http://bix-pp.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
+     XmlRoot(ElementName:="RecordSet", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
     Public Class RecordSet
         ''' <summary>
         ''' This public field is what gets serialized. Each record becomes a repeated Record element
@@ -121,7 +121,7 @@ Namespace Melnevik.Schema30
 
 
     <System.Serializable(),  _
-     XmlRoot(ElementName:="VectorItem", Namespace:="http://bix-pp.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
+     XmlRoot(ElementName:="VectorItem", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
     Public Class VectorItem
         ''' <summary>
         ''' XmlSerializer writes these fields in declaration order, so moving a field here moves its
@@ -232,7 +232,7 @@ Namespace Melnevik.Schema30
 
 
     <System.Serializable(),  _
-     XmlRoot(ElementName:="GISinformation", Namespace:="http://bix-pp.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
+     XmlRoot(ElementName:="GISinformation", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
     Public Class GISinformation
         <XmlElement(ElementName:="Latitude", IsNullable:=false, DataType:="double"), EditorBrowsable(EditorBrowsableState.Advanced)>   Public __Latitude As Double
         ''' <summary>
@@ -293,7 +293,7 @@ Namespace Melnevik.Schema30
 
 
     <System.Serializable(),  _
-     XmlRoot(ElementName:="Record", Namespace:="http://bix-pp.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
+     XmlRoot(ElementName:="Record", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
     Public Class Record
         <XmlElement(ElementName:="Days", IsNullable:=false, DataType:="double"), EditorBrowsable(EditorBrowsableState.Advanced)>   Public __Days As Double
         ''' <summary>
@@ -351,7 +351,7 @@ Namespace Melnevik.Schema30
 
 
     <System.Serializable(),  _
-     XmlRoot(ElementName:="HexHeader", Namespace:="http://bix-pp.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
+     XmlRoot(ElementName:="HexHeader", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
     Public Class HexHeader
         <XmlElement(ElementName:="Name", IsNullable:=false, DataType:="string"), EditorBrowsable(EditorBrowsableState.Advanced)>   Public __Name As String
         <XmlElement(ElementName:="RecordFormat", IsNullable:=false, DataType:="string"), EditorBrowsable(EditorBrowsableState.Advanced)>   Public __RecordFormat As String
@@ -407,7 +407,7 @@ Namespace Melnevik.Schema30
 
 
     <System.Serializable(),  _
-     XmlRoot(ElementName:="SoundItem", Namespace:="http://bix-pp.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
+     XmlRoot(ElementName:="SoundItem", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
     Public Class SoundItem
         <XmlElement(ElementName:="Index", IsNullable:=false, DataType:="long"), EditorBrowsable(EditorBrowsableState.Advanced)>   Public __Index As Long
         ''' <summary>
@@ -465,7 +465,7 @@ Namespace Melnevik.Schema30
 
 
     <System.Serializable(),  _
-     XmlRoot(ElementName:="RecordingDefinition", Namespace:="http://bix-pp.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
+     XmlRoot(ElementName:="RecordingDefinition", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=false)>  _
     Public Class RecordingDefinition
         ''' <summary>
         ''' The five item kinds are five separate repeated element lists. In the output, all

@@ -4,7 +4,7 @@ Imports System.Xml.Serialization
 
 Namespace Melnevik.Schema30
 <System.Serializable(), _
- XmlRoot(ElementName:="Vector", [Namespace]:="http://w3.melnevik.example/BIX-pp/XMLSchema", IsNullable:=False)> _
+ XmlRoot(ElementName:="Vector", [Namespace]:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
 Public Class Vector
 
     ''' <summary>

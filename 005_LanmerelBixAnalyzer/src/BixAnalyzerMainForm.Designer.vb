@@ -40,11 +40,11 @@ Partial Class BixAnalyzerMainForm
     Private WithEvents MenuItem5 As System.Windows.Forms.MenuItem
     Private WithEvents MenuItem7 As System.Windows.Forms.MenuItem
     Private WithEvents MenuItem8 As System.Windows.Forms.MenuItem
-    Private WithEvents R2ChartPanel1 As BixAnalyzer.R2ChartPanel
-    Private WithEvents InformationPanel1 As BixAnalyzer.InformationPanel
+    Private WithEvents R2ChartPanel1 As Lanmerel.BixAnalyzer.R2ChartPanel
+    Private WithEvents InformationPanel1 As Lanmerel.BixAnalyzer.InformationPanel
     Private WithEvents TabPage4 As System.Windows.Forms.TabPage
-    Private WithEvents EodResultGridPanel1 As BixAnalyzer.EODResultGridPanel
-    Private WithEvents SelectedFactorsPanel1 As BixAnalyzer.SelectedFactorsPanel
+    Private WithEvents EodResultGridPanel1 As Lanmerel.BixAnalyzer.EODResultGridPanel
+    Private WithEvents SelectedFactorsPanel1 As Lanmerel.BixAnalyzer.SelectedFactorsPanel
     Private WithEvents ContextMenu As System.Windows.Forms.ContextMenu
     Friend WithEvents MenuItem9 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem10 As System.Windows.Forms.MenuItem
@@ -78,13 +78,13 @@ Partial Class BixAnalyzerMainForm
         Me.SaveAnalyzedDataDialog = New System.Windows.Forms.SaveFileDialog()
         Me._tabControl = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
-        Me.InformationPanel1 = New BixAnalyzer.InformationPanel()
+        Me.InformationPanel1 = New Lanmerel.BixAnalyzer.InformationPanel()
         Me.TabPage2 = New System.Windows.Forms.TabPage()
-        Me.R2ChartPanel1 = New BixAnalyzer.R2ChartPanel()
+        Me.R2ChartPanel1 = New Lanmerel.BixAnalyzer.R2ChartPanel()
         Me.TabPage4 = New System.Windows.Forms.TabPage()
-        Me.EodResultGridPanel1 = New BixAnalyzer.EODResultGridPanel()
+        Me.EodResultGridPanel1 = New Lanmerel.BixAnalyzer.EODResultGridPanel()
         Me.TabPage3 = New System.Windows.Forms.TabPage()
-        Me.SelectedFactorsPanel1 = New BixAnalyzer.SelectedFactorsPanel()
+        Me.SelectedFactorsPanel1 = New Lanmerel.BixAnalyzer.SelectedFactorsPanel()
         Me.ContextMenu = New System.Windows.Forms.ContextMenu()
         Me.MenuItem9 = New System.Windows.Forms.MenuItem()
         Me.MenuItem10 = New System.Windows.Forms.MenuItem()

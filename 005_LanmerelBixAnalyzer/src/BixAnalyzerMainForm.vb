@@ -265,10 +265,10 @@ Public Class BixAnalyzerMainForm
 
 
     Private Sub Stepwize()
-        Dim wizard As BixAnalyzer.StepwizeWizard.StepwizeWizard = New BixAnalyzer.StepwizeWizard.StepwizeWizard(_analyzedData)
+        Dim wizard As Lanmerel.BixAnalyzer.StepwizeWizard.StepwizeWizard = New Lanmerel.BixAnalyzer.StepwizeWizard.StepwizeWizard(_analyzedData)
 
         If wizard.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            Dim executor As AnalyzeExecutor = New BixAnalyzer.StepwizeWizard.StepwizeExecutor(wizard.AnalyzedData)
+            Dim executor As AnalyzeExecutor = New Lanmerel.BixAnalyzer.StepwizeWizard.StepwizeExecutor(wizard.AnalyzedData)
             AddHandler executor.AnalyzeFinished, AddressOf Executor_Finished
             executor.Execute()
         End If

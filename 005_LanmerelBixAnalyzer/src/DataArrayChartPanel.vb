@@ -29,12 +29,12 @@ Public Class DataArrayChartPanel
             ' Batching holds back redraws while every point is written, and is turned off
             ' again below.
             chart2D.IsBatched = True
-            chart2D.ChartGroups.Item(1).Data.NumPoints(1) = Value.Count
+            chart2D.ChartGroups.Item(1).Data.set_NumPoints(1, Value.Count)
             ' Chart points count from 1 and the array from 0, so point r plots element r-1 at
             ' x = r-1.
             For r As Integer = 1 To Value.Count
-                chart2D.ChartGroups.Item(1).Data.x(1, r) = r - 1
-                chart2D.ChartGroups.Item(1).Data.y(1, r) = Value.Item(r - 1)
+                chart2D.ChartGroups.Item(1).Data.set_x(1, r, r - 1)
+                chart2D.ChartGroups.Item(1).Data.set_y(1, r, Value.Item(r - 1))
             Next
             chart2D.IsBatched = False
         End Set

@@ -227,8 +227,8 @@ Partial Public Class R2ChartPanel
                 ' its matrix index. Initialize sizes the grid to match. For example, with
                 ' MaxReturnDays 20 and MaxAverageTerm 10, the grid is 21 by 10, filling Value(1,1)
                 ' to Value(21,10).
-                Me.Chart3D.ChartGroups.Item(1).ElevationData.Value(hodoi + 1, heikin + 1) _
-                   = r2(hodoi, heikin) * r2(hodoi, heikin)
+                Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(hodoi + 1, heikin + 1, _
+                   r2(hodoi, heikin) * r2(hodoi, heikin))
                    
             Next
         Next
@@ -258,8 +258,8 @@ Partial Public Class R2ChartPanel
             Dim heikin As Integer
 
             For heikin = 0 To MyBase.AnalyzedData.MaxAverageTerm - 1
-                Me.Chart3D.ChartGroups.Item(1).ElevationData.Value(hodoi + 1, heikin + 1) _
-                   = r2(hodoi, heikin)
+                Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(hodoi + 1, heikin + 1, _
+                   r2(hodoi, heikin))
             Next
 
         Next
@@ -282,11 +282,11 @@ Partial Public Class R2ChartPanel
                 ' Zero, and NaN (whose comparison is False), plot as +1. This agrees with the "+"
                 ' shown in the side table.
                 If r2(hodoi, heikin) < 0 Then
-                    Me.Chart3D.ChartGroups.Item(1).ElevationData.Value(hodoi + 1, heikin + 1) _
-                      = -1
+                    Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(hodoi + 1, heikin + 1, _
+                      -1)
                 Else
-                    Me.Chart3D.ChartGroups.Item(1).ElevationData.Value(hodoi + 1, heikin + 1) _
-                      = 1
+                    Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(hodoi + 1, heikin + 1, _
+                      1)
                 End If
             Next
 

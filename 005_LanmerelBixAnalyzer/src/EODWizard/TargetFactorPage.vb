@@ -33,7 +33,7 @@ Namespace EODWizard
         End Sub
 
         Private Sub dataItemComboBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dataItemComboBox.GotFocus
-            Me.SetMessage("探索の対象となる目的変数を選択します", MessageType.Info)
+            Me.SetMessage("探索の対象となる目的変数を選択します", MessageType.TYPE_INFORMATION)
         End Sub
 
         Private Sub dataItemComboBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dataItemComboBox.LostFocus

@@ -111,15 +111,15 @@ Public Class EODWizard
         Try
             ' Days are negated so the look-back plots left of day zero; e.g. min 1, max 10, term 5
             ' gives series 2 from -1 to -10 and series 1 from -1 to -15.
-            Chart2D.ChartGroups.Item(1).Data.x(2, 1) = CDbl(-minReturnUpDown.Value)
-            Chart2D.ChartGroups.Item(1).Data.x(2, 2) = CDbl(-maxReturnUpDown.Value)
-            Chart2D.ChartGroups.Item(1).Data.x(1, 1) = CDbl(-minReturnUpDown.Value)
+            Chart2D.ChartGroups.Item(1).Data.set_x(2, 1, CDbl(-minReturnUpDown.Value))
+            Chart2D.ChartGroups.Item(1).Data.set_x(2, 2, CDbl(-maxReturnUpDown.Value))
+            Chart2D.ChartGroups.Item(1).Data.set_x(1, 1, CDbl(-minReturnUpDown.Value))
             ' Series 1 is clipped when the look-back plus averaging period would reach past the
             ' recorded data.
             If AnalyzedData.TargetFactor.Record.Count > maxReturnUpDown.Value + maxTermUpDown.Value Then
-                Chart2D.ChartGroups.Item(1).Data.x(1, 2) = CInt(-(maxReturnUpDown.Value + maxTermUpDown.Value))
+                Chart2D.ChartGroups.Item(1).Data.set_x(1, 2, CInt(-(maxReturnUpDown.Value + maxTermUpDown.Value)))
             Else
-                Chart2D.ChartGroups.Item(1).Data.x(1, 2) = -AnalyzedData.TargetFactor.Record.Count - 1
+                Chart2D.ChartGroups.Item(1).Data.set_x(1, 2, -AnalyzedData.TargetFactor.Record.Count - 1)
             End If
         Catch ex As Exception
         End Try
@@ -142,10 +142,10 @@ Public Class EODWizard
         currentDayListBox.EndUpdate()
         ' This page splits the range instead: with min 1, max 10, term 5, series 1 spans -1 to -10
         ' and series 2 spans -10 to -15.
-        Chart2D.ChartGroups.Item(1).Data.x(1, 2) = CType(-maxReturnUpDown.Value, Double)
-        Chart2D.ChartGroups.Item(1).Data.x(2, 1) = CType(-maxReturnUpDown.Value, Double)
-        Chart2D.ChartGroups.Item(1).Data.x(2, 2) = CDbl(-(maxReturnUpDown.Value + maxTermUpDown.Value))
-        Chart2D.ChartGroups.Item(1).Data.x(1, 1) = CDbl(-minReturnUpDown.Value)
+        Chart2D.ChartGroups.Item(1).Data.set_x(1, 2, CType(-maxReturnUpDown.Value, Double))
+        Chart2D.ChartGroups.Item(1).Data.set_x(2, 1, CType(-maxReturnUpDown.Value, Double))
+        Chart2D.ChartGroups.Item(1).Data.set_x(2, 2, CDbl(-(maxReturnUpDown.Value + maxTermUpDown.Value)))
+        Chart2D.ChartGroups.Item(1).Data.set_x(1, 1, CDbl(-minReturnUpDown.Value))
     End Sub
 
     Private Sub CurrentDayPage_CloseFromNext(ByVal sender As Object, ByVal e As Gui.Wizard.PageEventArgs) Handles CurrentDayPage.CloseFromBack, CurrentDayPage.CloseFromNext

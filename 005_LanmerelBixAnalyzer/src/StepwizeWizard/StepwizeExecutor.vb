@@ -129,7 +129,7 @@ Namespace StepwizeWizard
             Next
 
             ' x is 1-based in both dimensions, and row and column 0 stay unused. It is sized
-            ' before Yoko drops the target, so one column stays spare.
+            ' before Yoko drops the target, so the column after the factors holds the target.
             ReDim x(Tate, Yoko)
             list = New System.Collections.ArrayList
             indexValue = Me.AnalyzedData.TargetFactor.Index
@@ -151,9 +151,10 @@ Namespace StepwizeWizard
                 For j = 0 To Yoko - 1
                     x(i + 1, j + 1) = allIndepedents(j).MaxR2Average.Item(i)
                 Next j
+                x(i + 1, Yoko + 1) = output(i)
             Next
 
-            NV = Yoko
+            NV = Yoko + 1
             NC = Tate
 
             ReDim AVERAGE(NV)
@@ -195,7 +196,7 @@ Namespace StepwizeWizard
 
             Dim variables As New FactorCollection
 
-            For For1 = 0 To CShort(NSTEP - 1)
+            For For1 = 0 To CShort(MXX - 1)
 
                 If NumberX(For1) <> "" Then
                     ' NumberX holds 1-based column numbers, so subtracting 1 gives the position in

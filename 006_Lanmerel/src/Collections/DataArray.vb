@@ -60,7 +60,7 @@ Namespace Collections
 
         Default Public Property Item(ByVal index As Integer) As Double
             Get
-                If dataExistences(index) Or Double.IsNaN(values(index)) = False Then
+                If dataExistences(index) And Double.IsNaN(values(index)) = False Then
                     Return values(index)
                 Else
                     Return _missingDataValue

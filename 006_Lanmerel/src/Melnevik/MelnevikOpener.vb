@@ -36,11 +36,9 @@ Namespace Melnevik
         Public Function Open(ByVal _uri As Uri) As Schema30.BIX_pp
             ' xml reader
             Dim _reader As XmlTextReader = New XmlTextReader(_uri.ToString)
-            ' With no resolver, DTDs, entities and schema locations named inside the document are
-            ' not fetched.
-            _reader.XmlResolver = Nothing
+            ' The readers keep their default resolver: without one the validator never takes the
+            ' schema below from the collection, and no document would be validated.
             Dim _validatedReader As XmlValidatingReader = New XmlValidatingReader(_reader)
-            _validatedReader.XmlResolver = Nothing
             ' check xml
             _validatedReader.ValidationType = ValidationType.Schema
             ' xml schema

@@ -44,7 +44,7 @@ Public Class BixAnalyzerMainForm
             Case "SaveAnalyzedData"
                 SaveAnalyzedData()
             Case "EOD"
-                EOD()
+                EOD(_analyzedData)
             Case "SelectedFactor"
                 Stepwize()
         End Select
@@ -91,9 +91,9 @@ Public Class BixAnalyzerMainForm
             End Select
         End If
         If Me.OpenMelnevikDialog.ShowDialog(Me) = DialogResult.OK Then
+            Dim opened As New AnalyzedData()
             Try
-                _analyzedData = New AnalyzedData()
-                _analyzedData.BIX_pp = _melnevikOpener.Open(OpenMelnevikDialog.FileName)
+                opened.BIX_pp = _melnevikOpener.Open(OpenMelnevikDialog.FileName)
             Catch ex As InvalidOperationException
                 MessageBox.Show("選択されたファイルはBix-pp(version 3.0)形式ではありません。")
                 Console.WriteLine(ex)
@@ -109,7 +109,7 @@ Public Class BixAnalyzerMainForm
                 ' The influence-period wizard opens right after a Bix-pp file loads. The file name
                 ' is cleared afterwards so the next Save asks for a new name instead of
                 ' overwriting a file that was opened earlier.
-                EOD()
+                EOD(opened)
                 _analyzedDataFileName = ""
             Catch ex As Exception
                 Console.WriteLine(ex)
@@ -251,8 +251,8 @@ Public Class BixAnalyzerMainForm
     End Sub
 
 
-    Private Sub EOD()
-        Dim wizard As AnalyzeWizardForm = New EODWizard2.EODWizard(_analyzedData)
+    Private Sub EOD(ByVal data As AnalyzedData)
+        Dim wizard As AnalyzeWizardForm = New EODWizard2.EODWizard(data)
 
         If wizard.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             ' The executor gets the wizard's data, not the field, and the result comes back only

@@ -27,17 +27,11 @@ namespace OlectraChartStandIn
         public Legend Legend { get { return null; } }
         public Border Border { get { return null; } }
         public Interior Interior { get { return null; } }
-        public bool IsDoubleBuffered { get; set; }
         public ChartArea ChartArea { get { return this; } }
         public ChartGroupCollection ChartGroups { get { return this; } }
         public ChartLabelCollection ChartLabels { get { return null; } }
-        public int ErrorOffset { get; set; }
         public ActionMapCollection ActionMaps { get { return this; } }
-        public int hWnd { get; set; }
-        public bool AllowUserChanges { get; set; }
         public IDataCursor DataSource { get; set; }
-        public object ChartDispatch { get { return this; } }
-        public string DataPath { get; set; }
 
         AxisCollection ChartArea.Axes { get { return this; } }
 
@@ -70,16 +64,8 @@ namespace OlectraChartStandIn
         {
         }
 
-        public bool Load(string FileName) { throw NotInStandIn("Load"); }
-        public bool Save(string FileName) { throw NotInStandIn("Save"); }
         public bool DrawToDC(int Hdc, FormatConstants Format, ScaleConstants Scale, int Left, int Top, int Width, int Height) { throw NotInStandIn("DrawToDC"); }
         public bool PrintChart(FormatConstants Format, ScaleConstants Scale, int Left, int Top, int Width, int Height) { throw NotInStandIn("PrintChart"); }
-        public bool ShowChartEditorElement(short Element, bool Show) { throw NotInStandIn("ShowChartEditorElement"); }
-        public bool IsChartEditorElementVisible(short Element) { throw NotInStandIn("IsChartEditorElementVisible"); }
-        public bool LoadURL(string URLName) { throw NotInStandIn("LoadURL"); }
-        public bool SaveImageAsJpeg(string FileName, int Quality, bool GrayScale, bool OptimizeCompression, bool ProgressiveJpeg) { throw NotInStandIn("SaveImageAsJpeg"); }
-        public bool SaveImageAsPng(string FileName, bool Interlace) { throw NotInStandIn("SaveImageAsPng"); }
-        public void AboutBox() { throw NotInStandIn("AboutBox"); }
 
         // Each series is a line through its points; points without a number leave a gap.
         protected override void Draw(Graphics g, Rectangle bounds)

@@ -29,17 +29,11 @@ namespace OlectraChartStandIn
         public Legend Legend { get { return null; } }
         public Border Border { get { return null; } }
         public Interior Interior { get { return null; } }
-        public bool IsDoubleBuffered { get; set; }
         public ChartArea ChartArea { get { return this; } }
         public ChartGroupCollection ChartGroups { get { return this; } }
         public ChartLabelCollection ChartLabels { get { return null; } }
-        public int ErrorOffset { get; set; }
         public ActionMapCollection ActionMaps { get { return this; } }
         public PreviewMethodConstants PreviewMethod { get; set; }
-        public int hWnd { get; set; }
-        public bool AllowUserChanges { get; set; }
-        public object ChartDispatch { get { return this; } }
-        public string DataPath { get; set; }
 
         // The maps added since the last RemoveAll, in the order they were added.
         public IList<ActionMap3D> Maps { get { return actionMaps.AsReadOnly(); } }
@@ -86,16 +80,8 @@ namespace OlectraChartStandIn
         {
         }
 
-        public bool Load(string FileName) { throw NotInStandIn("Load"); }
-        public bool Save(string FileName) { throw NotInStandIn("Save"); }
         public bool DrawToDC(int Hdc, FormatConstants Format, ScaleConstants Scale, int Left, int Top, int Width, int Height) { throw NotInStandIn("DrawToDC"); }
         public bool PrintChart(FormatConstants Format, ScaleConstants Scale, int Left, int Top, int Width, int Height) { throw NotInStandIn("PrintChart"); }
-        public bool ShowChartEditorElement(short Element, bool Show) { throw NotInStandIn("ShowChartEditorElement"); }
-        public bool IsChartEditorElementVisible(short Element) { throw NotInStandIn("IsChartEditorElementVisible"); }
-        public bool LoadURL(string URLName) { throw NotInStandIn("LoadURL"); }
-        public bool SaveImageAsJpeg(string FileName, int Quality, bool GrayScale, bool OptimizeCompression, bool ProgressiveJpeg) { throw NotInStandIn("SaveImageAsJpeg"); }
-        public bool SaveImageAsPng(string FileName, bool Interlace) { throw NotInStandIn("SaveImageAsPng"); }
-        public void AboutBox() { throw NotInStandIn("AboutBox"); }
 
         // Rows run down, columns across; cells without a number are gray. The z axis bounds are
         // the axis's own values unless they are left at their defaults, which follow the data.

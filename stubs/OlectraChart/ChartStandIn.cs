@@ -79,6 +79,25 @@ namespace OlectraChartStandIn
             return true;
         }
 
+        // The control's settings that the program leaves alone are only kept.
+        public bool IsDoubleBuffered { get; set; }
+        public int ErrorOffset { get; set; }
+        public int hWnd { get; set; }
+        public bool AllowUserChanges { get; set; }
+        public object ChartDispatch { get { return this; } }
+        public string DataPath { get; set; }
+
+        // What the real control does with files, editors and images of its own is not part of
+        // the stand-in.
+        public bool Load(string FileName) { throw NotInStandIn("Load"); }
+        public bool Save(string FileName) { throw NotInStandIn("Save"); }
+        public bool ShowChartEditorElement(short Element, bool Show) { throw NotInStandIn("ShowChartEditorElement"); }
+        public bool IsChartEditorElementVisible(short Element) { throw NotInStandIn("IsChartEditorElementVisible"); }
+        public bool LoadURL(string URLName) { throw NotInStandIn("LoadURL"); }
+        public bool SaveImageAsJpeg(string FileName, int Quality, bool GrayScale, bool OptimizeCompression, bool ProgressiveJpeg) { throw NotInStandIn("SaveImageAsJpeg"); }
+        public bool SaveImageAsPng(string FileName, bool Interlace) { throw NotInStandIn("SaveImageAsPng"); }
+        public void AboutBox() { throw NotInStandIn("AboutBox"); }
+
         protected static Exception NotInStandIn(string member)
         {
             return new NotSupportedException(member + " is not part of the chart stand-in.");

@@ -10,20 +10,17 @@ namespace OlectraChartStandIn
 {
     public class Chart2DStandIn : ChartStandIn, _DChart2D, ChartArea, AxisCollection, ChartGroupCollection, ActionMapCollection
     {
-        private readonly TitleStandIn header, footer;
         private readonly List<Axis2D> axes = new List<Axis2D>();
         private readonly List<ChartGroup2D> groups = new List<ChartGroup2D>();
 
         public Chart2DStandIn(Control host) : base(host)
         {
-            header = new TitleStandIn(this);
-            footer = new TitleStandIn(this);
             for (int i = 0; i < 3; i++)
                 axes.Add(new Axis2D(this));
         }
 
-        public Title Header { get { return header; } }
-        public Title Footer { get { return footer; } }
+        public Title Header { get { return HeaderTitle; } }
+        public Title Footer { get { return FooterTitle; } }
         public Legend Legend { get { return null; } }
         public Border Border { get { return null; } }
         public Interior Interior { get { return null; } }

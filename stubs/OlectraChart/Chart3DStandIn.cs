@@ -11,21 +11,18 @@ namespace OlectraChartStandIn
 {
     public class Chart3DStandIn : ChartStandIn, _DChart3D, ChartArea, AxisCollection, ChartGroupCollection, ActionMapCollection
     {
-        private readonly TitleStandIn header, footer;
         private readonly List<Axis3D> axes = new List<Axis3D>();
         private readonly List<ChartGroup3D> groups = new List<ChartGroup3D>();
         private readonly List<ActionMap3D> actionMaps = new List<ActionMap3D>();
 
         public Chart3DStandIn(Control host) : base(host)
         {
-            header = new TitleStandIn(this);
-            footer = new TitleStandIn(this);
             for (int i = 0; i < 3; i++)
                 axes.Add(new Axis3D(this));
         }
 
-        public Title Header { get { return header; } }
-        public Title Footer { get { return footer; } }
+        public Title Header { get { return HeaderTitle; } }
+        public Title Footer { get { return FooterTitle; } }
         public Legend Legend { get { return null; } }
         public Border Border { get { return null; } }
         public Interior Interior { get { return null; } }

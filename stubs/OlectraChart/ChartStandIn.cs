@@ -16,10 +16,13 @@ namespace OlectraChartStandIn
 
         private readonly Control host;
         private bool isBatched;
+        protected readonly TitleStandIn HeaderTitle, FooterTitle;
 
         protected ChartStandIn(Control host)
         {
             this.host = host;
+            HeaderTitle = new TitleStandIn(this);
+            FooterTitle = new TitleStandIn(this);
             host.Paint += delegate(object sender, PaintEventArgs e) { Draw(e.Graphics, host.ClientRectangle); };
         }
 

@@ -90,4 +90,15 @@ Public Module Helpers
         Return result
     End Function
 
+    ''' <summary>
+    ''' The first control of the given type inside a panel, searched depth first.
+    ''' </summary>
+    Public Function Find(Of T As Control)(ByVal parent As Control) As T
+        For Each child As Control In parent.Controls
+            Dim found As T = If(TypeOf child Is T, CType(child, T), Find(Of T)(child))
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
 End Module

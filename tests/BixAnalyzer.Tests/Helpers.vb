@@ -91,6 +91,23 @@ Public Module Helpers
     End Function
 
     ''' <summary>
+    ''' The result of an EOD search and stepwise selection, as the main form gets it, on three
+    ''' factors: F1 follows minus the 4-day mean of F3 from 3 days before; F2 is noise.
+    ''' </summary>
+    Public Function Searched() As AnalyzedData
+        Dim random As New Random(2)
+        Dim heat As Double() = Noise(150, random)
+        Dim data As New AnalyzedData()
+        data.AllFactor = New FactorCollection(New Factor() { _
+            NewFactor(1, Driven(heat, 3, 4, -1, random)), NewFactor(2, Noise(150, random)), NewFactor(3, heat)})
+        data.TargetFactor = data.AllFactor(0)
+        data.MaxReturnDays = 8
+        data.MaxAverageTerm = 6
+        data = Run(New Lanmerel.BixAnalyzer.EODWizard.EODExecutor(data))
+        Return Run(New Lanmerel.BixAnalyzer.StepwizeWizard.StepwizeExecutor(data))
+    End Function
+
+    ''' <summary>
     ''' The first control of the given type inside a panel, searched depth first.
     ''' </summary>
     Public Function Find(Of T As Control)(ByVal parent As Control) As T

@@ -48,19 +48,7 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub StepwiseSelectsTheFactorThatDrivesTheTargetAndNotTheNoise()
-        Dim random As New Random(2)
-        Dim heat As Double() = Noise(150, random)
-        Dim data As New AnalyzedData()
-        data.AllFactor = New FactorCollection(New Factor() { _
-            NewFactor(1, Driven(heat, 2, 3, 1, random)), NewFactor(2, Noise(150, random)), NewFactor(3, heat)})
-        data.TargetFactor = data.AllFactor(0)
-        data.MaxReturnDays = 6
-        data.MaxAverageTerm = 6
-
-        data = Run(New Lanmerel.BixAnalyzer.EODWizard.EODExecutor(data))
-        data = Run(New Lanmerel.BixAnalyzer.StepwizeWizard.StepwizeExecutor(data))
-
-        Assert.Equal(New Integer() {3}, data.SelectedFactorIndices)
+        Assert.Equal(New Integer() {3}, Searched().SelectedFactorIndices)
     End Sub
 
     <Fact>

@@ -6,22 +6,6 @@ Imports Lanmerel.BixAnalyzer
 ''' </summary>
 Public Class ResultPanelTests
 
-    ''' <summary>
-    ''' F1 follows minus the 4-day mean of F3 from 3 days before; F2 is noise.
-    ''' </summary>
-    Private Shared Function Searched() As AnalyzedData
-        Dim random As New Random(2)
-        Dim heat As Double() = Noise(150, random)
-        Dim data As New AnalyzedData()
-        data.AllFactor = New FactorCollection(New Factor() { _
-            NewFactor(1, Driven(heat, 3, 4, -1, random)), NewFactor(2, Noise(150, random)), NewFactor(3, heat)})
-        data.TargetFactor = data.AllFactor(0)
-        data.MaxReturnDays = 8
-        data.MaxAverageTerm = 6
-        data = Run(New Lanmerel.BixAnalyzer.EODWizard.EODExecutor(data))
-        Return Run(New Lanmerel.BixAnalyzer.StepwizeWizard.StepwizeExecutor(data))
-    End Function
-
     <Fact>
     Public Sub R2ChartPanelDrawsTheSelectedFactorsR2RAndSignAtItsLagAndPeriod()
         Dim data As AnalyzedData = Searched()

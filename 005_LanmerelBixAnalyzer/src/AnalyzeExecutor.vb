@@ -34,6 +34,7 @@ Public MustInherit Class AnalyzeExecutor
         ' runs off the UI thread and must not touch controls directly.
         ThreadPool.QueueUserWorkItem(New WaitCallback(AddressOf ExecuteRelay), status)
         status.ShowDialog()
+        status.Dispose()
     End Sub
 
     Private Sub ExecuteRelay(ByVal status As Object)

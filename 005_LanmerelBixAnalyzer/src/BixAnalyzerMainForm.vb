@@ -83,6 +83,7 @@ Public Class BixAnalyzerMainForm
             Select Case result
                 Case Windows.Forms.DialogResult.Yes
                     SaveAnalyzedData()
+                    If Not _saved Then Return
                 Case Windows.Forms.DialogResult.No
 
                 Case Windows.Forms.DialogResult.Cancel
@@ -100,9 +101,11 @@ Public Class BixAnalyzerMainForm
                 Return
             Catch ex As NullReferenceException
                 Console.WriteLine(ex)
+                MessageBox.Show(ex.Message)
                 Return
             Catch ex As Exception
                 Console.WriteLine(ex)
+                MessageBox.Show(ex.Message)
                 Return
             End Try
             Try
@@ -124,6 +127,7 @@ Public Class BixAnalyzerMainForm
             Select Case result
                 Case Windows.Forms.DialogResult.Yes
                     SaveAnalyzedData()
+                    If Not _saved Then Return
                 Case Windows.Forms.DialogResult.Cancel
                     Return
             End Select
@@ -152,6 +156,7 @@ Public Class BixAnalyzerMainForm
                 Return
             Catch ex As Exception
                 Console.WriteLine(ex)
+                MessageBox.Show(ex.Message)
                 Return
             Finally
                 ' This runs even when a Catch block returns, so the file handle is always
@@ -209,12 +214,13 @@ Public Class BixAnalyzerMainForm
         Try
 
             ' A Nothing RMatrix on the first factor means no influence-period search has run yet.
-            ' Only the information panel is enabled, and factor selection stays off because it
-            ' needs that result. Any exception here is only logged, leaving the panels as they
-            ' were.
+            ' Only the information panel is enabled and given the data, and factor selection stays
+            ' off because it needs that result. Any exception here is only logged, leaving the
+            ' panels as they were.
             If _analyzedData.AllFactor(0).RMatrix Is Nothing Then
                 SelectedFactorsButton.Enabled = False
                 InformationPanel1.Enabled = True
+                InformationPanel1.AnalyzedData = _analyzedData
                 R2ChartPanel1.Enabled = False
                 EodResultGridPanel1.Enabled = False
             Else
@@ -228,6 +234,8 @@ Public Class BixAnalyzerMainForm
             End If
             If _analyzedData.SelectedFactor Is Nothing Then
                 SelectedFactorsPanel1.Enabled = False
+                ' The panel still gets the data, so it drops an earlier analysis's selection.
+                SelectedFactorsPanel1.AnalyzedData = _analyzedData
             Else
                 SelectedFactorsPanel1.Enabled = True
                 SelectedFactorsPanel1.AnalyzedData = _analyzedData
@@ -300,10 +308,12 @@ Public Class BixAnalyzerMainForm
             Select Case result
                 Case Windows.Forms.DialogResult.Yes
                     SaveAnalyzedData()
+                    e.Cancel = Not _saved
                 Case Windows.Forms.DialogResult.No
 
                 Case Windows.Forms.DialogResult.Cancel
-                    ' Cancel keeps the form open. Yes saves first and then lets it close.
+                    ' Cancel keeps the form open. Yes saves first and lets it close only once the
+                    ' save has succeeded.
                     e.Cancel = True
             End Select
         End If

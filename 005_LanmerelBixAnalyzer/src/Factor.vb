@@ -49,13 +49,13 @@ Public Class Factor
         Me.Comment = dataItem.Comment
 
         ' The length starts at the last record's whole day plus one and is raised to the
-        ' largest whole day seen. Days 0 to 9 in order give a length of 10.
+        ' largest whole day seen plus one. Days 0 to 9 in any order give a length of 10.
         Dim counter As Integer = CInt(Int(melnevik.RecordSet(melnevik.RecordSet.Count - 1).Days + 1))
         Dim days2 As Integer
         For Each r As Record In melnevik.RecordSet
             days2 = CInt(Int(r.Days))
-            If days2 > counter Then
-                counter = days2
+            If days2 >= counter Then
+                counter = days2 + 1
             End If
         Next
         Me._record = New Collections.DataArray(counter)

@@ -153,7 +153,12 @@ Partial Public Class R2ChartPanel
                 Grid(5, 0).Value = selectedFactor.MaxR2
 
                 ' The sign is read at the factor's best cell, using the same [return days, term -
-                ' 1] layout as the chart. A correlation of exactly 0 shows as "+".
+                ' 1] layout as the chart. A correlation of exactly 0 shows as "+", and a missing
+                ' matrix leaves the sign empty.
+                If selectedFactor.RMatrix Is Nothing Then
+                    Grid(7, 0).Value = ""
+                    Return
+                End If
                 plusMinusFlag = selectedFactor.RMatrix(selectedFactor.ReturnDays, selectedFactor.AverageTerm - 1)
                 If plusMinusFlag < 0 Then
                     Grid(7, 0).Value = "-"

@@ -48,8 +48,9 @@ Public Class ResultForm
     End Sub
 
     Private Sub UpdateSelectedFactorsPanel()
-        ' Without selected factors no tab is added, and an existing tab keeps its previous data.
-        If _analyzedData.SelectedFactor Is Nothing Then
+        ' Without selected factors no tab is added, and an existing tab gets the new data, which
+        ' clears its earlier selection.
+        If _analyzedData.SelectedFactor Is Nothing And _selectedFactorsPanel Is Nothing Then
             Exit Sub
         End If
         If _selectedFactorsPanel Is Nothing Then

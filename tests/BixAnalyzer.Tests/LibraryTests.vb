@@ -21,6 +21,8 @@ Public Class LibraryTests
         Assert.Equal(9.0, bix.RecordSet(2).ItemCollection(0).Value2)
         Assert.Same(bix, opened.BIX_pp)
         Assert.Equal(New Uri(path), opened.Uri)
+        ' The file is closed again, so it can be opened for writing alone.
+        IO.File.Open(path, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Close()
     End Sub
 
     <Fact>
@@ -42,6 +44,9 @@ Public Class LibraryTests
         Assert.False(values.DataExisted(0))
         Assert.Equal(0.0, values(0))
         Assert.Equal(4.0, values(1))
+
+        values.SerializedString = New DataArray(0).SerializedString
+        Assert.Equal(0, values.Count)
     End Sub
 
     <Fact>
@@ -55,6 +60,13 @@ Public Class LibraryTests
         twoPoint.InterpolationCollection = SeriesWithGaps()
         twoPoint.Interpolate()
         Assert.Equal(New Double() {4, 6, 8, 10, 7, 5, 3}, Values(twoPoint.InterpolationCollection))
+
+        ' Search and removal go by the current values.
+        Dim series As InterpolationCollection = twoPoint.InterpolationCollection
+        Assert.True(series.Contains(10))
+        Assert.Equal(6, series.IndexOf(3, 2))
+        series.Remove(7)
+        Assert.Equal(New Double() {4, 6, 8, 10, 5, 3}, Values(series))
     End Sub
 
     ' 4, gap, gap, 10, 7, gap, 3
@@ -105,7 +117,8 @@ Public Class LibraryTests
     Private Class TwoPageWizard
         Inherits Lanmerel.Wizard.Wizard
 
-        Public ReadOnly First As New WizardPage, Second As New WizardPage
+        Public ReadOnly First As New WizardPage
+        Public Second As New WizardPage
         Public Finished As Integer
 
         Public Overrides Sub AddPages()
@@ -164,6 +177,53 @@ Public Class LibraryTests
             Find(Of Button)(dialog, "cancelButton2").PerformClick()
             Assert.Equal(DialogResult.Cancel, dialog.DialogResult)
             Assert.Equal(0, cancelled.Finished)
+        End Using
+
+        ' A modal dialog stays open while the wizard refuses to cancel.
+        Dim vetoing As New VetoingWizard()
+        Using dialog As New WizardDialog(vetoing), timer As New Timer()
+            timer.Interval = 50
+            AddHandler timer.Tick, Sub(sender, e) Find(Of Button)(dialog, "cancelButton2").PerformClick()
+            timer.Start()
+            Assert.Equal(DialogResult.Cancel, dialog.ShowDialog())
+            Assert.Equal(2, vetoing.Cancels)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Refuses the first cancel and allows the next.
+    ''' </summary>
+    Private Class VetoingWizard
+        Inherits TwoPageWizard
+        Implements IWizard
+
+        Public Cancels As Integer
+
+        Public Function RefuseOnce() As Boolean Implements IWizard.PerformCancel
+            Cancels += 1
+            Return Cancels > 1
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub TargetPageKeepsItsFactorsAndChoiceWhenTurnedToAgain()
+        Dim wizard As New TwoPageWizard()
+        Dim data As New Lanmerel.BixAnalyzer.AnalyzedData()
+        data.BIX_pp = New MelnevikOpener().Open(WriteBix({"yield", "heat"}, {New Double() {1, 2}, New Double() {3, 4}}))
+        wizard.WizardVisitor = data
+        wizard.Second = New Lanmerel.BixAnalyzer.EODWizard.TargetFactorPage()
+        Using dialog As New WizardDialog(wizard)
+            dialog.Show()
+            wizard.First.SetPageComplete(True)
+            Find(Of Button)(dialog, "nextButton").PerformClick()
+            Dim factors As ComboBox = Find(Of ComboBox)(dialog, "dataItemComboBox")
+            factors.SelectedIndex = 1
+            Find(Of Button)(dialog, "backButton").PerformClick()
+            Find(Of Button)(dialog, "nextButton").PerformClick()
+
+            Assert.Equal(2, factors.Items.Count)
+            Assert.Same(data.AllFactor(1), factors.SelectedItem)
+            Assert.Same(data.AllFactor(1), data.TargetFactor)
         End Using
     End Sub
 

@@ -11,6 +11,18 @@ Public Class ProgramTests
         data.BIX_pp = New MelnevikOpener().Open(WriteBix({"yield", "heat"}, {New Double() {1, Double.NaN, 3}, New Double() {7, 8, 9}}))
         Using wizard As New Lanmerel.BixAnalyzer.EODWizard2.EODWizard(data)
             wizard.Show()
+            ' Target, periods, current day: check heat there and leave, then uncheck it and leave.
+            Dim buttons As Control.ControlCollection = Find(Of Button)(Find(Of Gui.Wizard.Wizard)(wizard)).Parent.Controls
+            Dim backButton As Button = CType(buttons(0), Button), nextButton As Button = CType(buttons(1), Button)
+            Dim currentDay As CheckedListBox = Find(Of CheckedListBox)(wizard)
+            nextButton.PerformClick() : nextButton.PerformClick()
+            currentDay.SetItemChecked(0, True)
+            backButton.PerformClick()
+            Assert.True(data.AllFactor(1).UseCurrentDay)
+            nextButton.PerformClick()
+            currentDay.SetItemChecked(0, False)
+            backButton.PerformClick()
+            Assert.False(data.AllFactor(1).UseCurrentDay)
         End Using
 
         Assert.Equal(2, data.AllFactor.Count)
@@ -21,6 +33,15 @@ Public Class ProgramTests
         Assert.False(yield.Record.DataExisted(1))
         Assert.Equal(3.0, yield.Record(2))
         Assert.Equal(9.0, data.AllFactor(1).Record(2))
+
+        ' A record of a later day before the last one still gets its slot.
+        Dim unordered As String = WriteBix({"a"}, {New Double() {5, 6, 7}})
+        IO.File.WriteAllText(unordered, IO.File.ReadAllText(unordered).Replace("<Days>0</Days>", "<Days>3</Days>"))
+        Dim bix As Lanmerel.Melnevik.Schema30.BIX_pp = New MelnevikOpener().Open(unordered)
+        Dim record As DataArray = New Factor(bix, bix.RecordingDefinition.DataItemCollection(0)).Record
+        Assert.Equal(4, record.Count)
+        Assert.Equal(5.0, record(3))
+        Assert.False(record.DataExisted(0))
     End Sub
 
     <Fact>
@@ -28,7 +49,8 @@ Public Class ProgramTests
         Dim random As New Random(1)
         Dim heat As Double() = Noise(120, random)
         Dim data As New AnalyzedData()
-        data.AllFactor = New FactorCollection(New Factor() {NewFactor(1, Driven(heat, 3, 4, -1, random)), NewFactor(2, heat)})
+        Dim constant(119) As Double
+        data.AllFactor = New FactorCollection(New Factor() {NewFactor(1, Driven(heat, 3, 4, -1, random)), NewFactor(2, heat), NewFactor(3, constant)})
         data.TargetFactor = data.AllFactor(0)
         data.MaxReturnDays = 8
         data.MaxAverageTerm = 8
@@ -44,11 +66,33 @@ Public Class ProgramTests
         Assert.Equal(8, found.RMatrix.GetLength(1))
         Assert.Equal(0, data.AllFactor(0).ReturnDays)
         Assert.Equal(1, data.AllFactor(0).AverageTerm)
+        ' A constant factor correlates nowhere, so no cell wins for it.
+        Assert.Equal(0.0, data.AllFactor(2).MaxR2)
+        Assert.Equal(1, data.AllFactor(2).AverageTerm)
     End Sub
 
     <Fact>
     Public Sub StepwiseSelectsTheFactorThatDrivesTheTargetAndNotTheNoise()
         Assert.Equal(New Integer() {3}, Searched().SelectedFactorIndices)
+
+        ' y = F3 + F4: F2, a noisy copy of that sum, enters first and leaves once both are in.
+        Dim random As New Random(3)
+        Dim columns(3)() As Double
+        For f As Integer = 0 To 3
+            columns(f) = Noise(80, random)
+        Next
+        For i As Integer = 0 To 79
+            columns(1)(i) = columns(2)(i) + columns(3)(i) + columns(1)(i) / 4
+            columns(0)(i) = columns(2)(i) + columns(3)(i) + columns(0)(i) / 50
+        Next
+        Dim data As New AnalyzedData()
+        data.AllFactor = New FactorCollection()
+        For f As Integer = 0 To 3
+            data.AllFactor.Add(NewFactor(f + 1, columns(f)))
+            data.AllFactor(f).MaxR2Average = New DataArray(columns(f))
+        Next
+        data.TargetFactor = data.AllFactor(0)
+        Assert.Equal(New Integer() {4, 3}, Run(New Lanmerel.BixAnalyzer.StepwizeWizard.StepwizeExecutor(data)).SelectedFactorIndices)
     End Sub
 
     <Fact>

@@ -69,6 +69,12 @@ Public Class ResultPanelTests
             Assert.Equal(1, grid.RowsCount)
         End Using
 
+        ' The result form's tab drops the earlier selection too.
+        Using form As New ResultForm(Searched())
+            form.AnalyzedData = data
+            Assert.Equal(1, Find(Of SourceGrid2.Grid)(Find(Of SelectedFactorsPanel)(form)).RowsCount)
+        End Using
+
         Using panel As New InformationPanel()
             panel.AnalyzedData = data
             Assert.Equal("F1", Find(Of TextBox)(panel).Text)

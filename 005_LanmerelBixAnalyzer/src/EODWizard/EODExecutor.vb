@@ -98,7 +98,8 @@ Public Class EODExecutor
                     Next
                 Next
 
-                If tRMatrix(factorNum, dayi(n), termi(n) - 1) < 0 Then
+                ' termi stays 0 when no cell wins, and such a factor counts as positive.
+                If termi(n) > 0 AndAlso tRMatrix(factorNum, dayi(n), termi(n) - 1) < 0 Then
                     r(n) = "負"
                 Else
                     r(n) = "正"
@@ -123,11 +124,12 @@ Public Class EODExecutor
         For i = 0 To AllFactorCount - 1
             tmp = factors.Item(i)
             maxi2 = tmp.Index
-            ' Target and current-day factors are fixed at lag 0 and window 1.
+            ' Target and current-day factors, and a factor where no cell won, are fixed at lag 0
+            ' and window 1.
             If tmp.Index = Me.AnalyzedData.TargetFactor.Index Then
                 tmp.ReturnDays = 0
                 tmp.AverageTerm = 1
-            ElseIf tmp.UseCurrentDay Then
+            ElseIf tmp.UseCurrentDay Or termi(i) = 0 Then
                 tmp.ReturnDays = 0
                 tmp.AverageTerm = 1
             Else
@@ -196,10 +198,10 @@ Public Class EODExecutor
 
     ''' <summary>
     ''' Returns the signed Pearson r over indexes 0..E using population deviations; the caller
-    ''' squares it. a = {1,2,3} with b = {2,4,6} gives 1.
+    ''' squares it. a = {1,2,3} with b = {2,4,6} gives 1. Fewer than two pairs give NaN.
     ''' </summary>
     Private Function R2(ByVal a() As Double, ByVal b() As Double, ByVal E As Integer) As Double
-        If E = 1 Then R2 = 1 : Exit Function
+        If E < 1 Then R2 = Double.NaN : Exit Function
         Dim i As Integer
         Dim temp As Double, xe As Double, ye As Double, re As Double
         temp = 0 : Dim x2 As Double = 0

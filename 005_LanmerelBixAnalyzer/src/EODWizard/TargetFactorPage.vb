@@ -59,7 +59,8 @@ Namespace EODWizard
             Me.dataItemComboBox.BeginUpdate()
 
             Dim items As ComboBox.ObjectCollection = Me.dataItemComboBox.Items
-            items.Clear()
+            ' A bound list keeps its items, and binding the same factors again changes nothing.
+            If Me.dataItemComboBox.DataSource Is Nothing Then items.Clear()
             Me.dataItemComboBox.DataSource = parameter.AllFactor
 
             ' The match is by Index rather than by reference, so the earlier choice is restored

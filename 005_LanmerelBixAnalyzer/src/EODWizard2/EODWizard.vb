@@ -150,6 +150,10 @@ Public Class EODWizard
 
     Private Sub CurrentDayPage_CloseFromNext(ByVal sender As Object, ByVal e As Gui.Wizard.PageEventArgs) Handles CurrentDayPage.CloseFromBack, CurrentDayPage.CloseFromNext
         Dim factors As New FactorCollection()
+        ' Every listed factor is reset first, so an unchecked one stops using current-day data.
+        For Each factor As Factor In currentDayListBox.Items
+            factor.UseCurrentDay = False
+        Next
         For Each factor As Factor In currentDayListBox.CheckedItems
             factors.Add(AnalyzedData.AllFactor.GetFactorByIndex(factor.Index))
             factor.UseCurrentDay = True

@@ -121,9 +121,11 @@ Namespace Collections
                 Return Join(arr, " ")
             End Get
             Set(ByVal Value As String)
-                ' The text splits on single spaces only. An empty string or doubled spaces give
-                ' empty tokens, and Double.Parse rejects those with a FormatException.
+                ' The text splits on single spaces only. Doubled spaces give empty tokens, and
+                ' Double.Parse rejects those with a FormatException. An empty string, as written
+                ' for an empty array, gives no slots.
                 Dim arr As String() = Split(Value, " ")
+                If Value = "" Then arr = New String() {}
                 ' The size follows the token count, and earlier contents are dropped.
                 Me.Clear(arr.Length)
                 For index = 0 To arr.Length - 1

@@ -133,15 +133,36 @@ Namespace Melnevik
             List.Insert(index, New InterpolationData(value))
         End Sub
 
+        ''' <summary>
+        ''' Starts at startIndex and compares against the current Value, like IndexOf(value).
+        ''' </summary>
+        Public Overrides Function IndexOf(ByVal value As Double, ByVal startIndex As Integer) As Integer
+            Return IndexOf(value, startIndex, List.Count - startIndex)
+        End Function
+
+        Public Overrides Function IndexOf(ByVal value As Double, ByVal startIndex As Integer, ByVal count As Integer) As Integer
+            Dim index As Integer
+            For index = startIndex To startIndex + count - 1
+                If CType(List(index), InterpolationData).Value = value Then
+                    Return index
+                End If
+            Next
+            Return -1
+        End Function
+
+        ''' <summary>
+        ''' Removes the first slot whose current Value equals value. A value that is not there
+        ''' throws ArgumentOutOfRangeException.
+        ''' </summary>
         Public Overrides Sub Remove(ByVal value As Double)
             Dim index As Integer
             For index = 0 To List.Count
             Next
-            List.Remove(value)
+            List.RemoveAt(IndexOf(value))
         End Sub
 
         Public Overrides Function Contains(ByVal value As Double) As Boolean
-            Return List.Contains(value)
+            Return IndexOf(value) >= 0
         End Function
 
         ''' <summary>

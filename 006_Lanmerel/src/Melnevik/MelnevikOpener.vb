@@ -52,7 +52,13 @@ Namespace Melnevik
             _validatedReader.Schemas.Add("http://schema.example/BIX-pp/XMLSchema", New XmlTextReader(_sreader))
             ' Deserialize
             Dim _serializer As XmlSerializer = New XmlSerializer(GetType(Schema30.BIX_pp))
-            _melnevik = CType(_serializer.Deserialize(_validatedReader), Schema30.BIX_pp)
+            ' Closing the validating reader also closes the file reader under it, whether the
+            ' load succeeds or throws.
+            Try
+                _melnevik = CType(_serializer.Deserialize(_validatedReader), Schema30.BIX_pp)
+            Finally
+                _validatedReader.Close()
+            End Try
 
             ' Handlers run synchronously, and only after a successful load.
             OnMelnevikOpen(New MelnevikOpenEventArgs(_melnevik, _uri))

@@ -52,10 +52,10 @@ Public Class WizardDialog
         nextButton.Tag = IDialogConstants.ButtonType.TYPE_NEXT
         finishButton.Tag = IDialogConstants.ButtonType.TYPE_FINISH
         cancelButton2.Tag = IDialogConstants.ButtonType.TYPE_CANCEL
+        ' As the form's CancelButton this button would close a modal dialog on its own before
+        ' CancelPressed can ask the wizard, so it only reports the press.
+        cancelButton2.DialogResult = DialogResult.None
         wizard.AddPages()
-
-        ' パネル追加のとき、ShowStartingPageが配置次第となる
-        ShowStartingPage()
 
         Dim stream As System.IO.Stream
         Dim asm As System.Reflection.Assembly
@@ -69,6 +69,10 @@ Public Class WizardDialog
 
         stream = asm.GetManifestResourceStream("message_warning.gif")
         warningMessageImage = New Bitmap(stream)
+
+        ' パネル追加のとき、ShowStartingPageが配置次第となる
+        ' The icons are loaded first, so the starting page's message shows with its icon.
+        ShowStartingPage()
     End Sub
 
     Public Overridable Sub SetWizard(ByVal newWizard As IWizard)
@@ -264,10 +268,9 @@ Public Class WizardDialog
     End Sub
 
     Public Overridable Sub SetErrorMessage(ByVal newErrorMessage As String)
-        ' The unchanged check uses Like, so newErrorMessage is matched as a pattern, not as
-        ' literal text.
+        ' The unchanged check compares the text literally.
         If (errorMessage Is Nothing And newErrorMessage Is Nothing Or _
-          (Not (errorMessage Is Nothing) And errorMessage Like newErrorMessage)) Then
+          (Not (errorMessage Is Nothing) And String.Equals(errorMessage, newErrorMessage))) Then
             Return
         End If
         errorMessage = newErrorMessage
@@ -335,7 +338,7 @@ Public Class WizardDialog
     Private Sub ShowMessage(ByVal newMessage As String, ByVal newImage As Image)
 
         ' If the message hasn't changed we're done.
-        If (message Like newMessage And messageImage Is newImage) Then
+        If (String.Equals(message, newMessage) And messageImage Is newImage) Then
             Return
         End If
         message = newMessage
@@ -445,10 +448,10 @@ Public Class WizardDialog
     End Sub
 
     Protected Overrides Sub CancelPressed()
-        DialogResult = DialogResult.Cancel
-        ' The dialog closes only when the wizard's PerformCancel returns True, or when there is no
-        ' wizard.
-        CloseWizard()
+        ' The dialog closes, with DialogResult.Cancel, only when the wizard's PerformCancel returns
+        ' True, or when there is no wizard. The result is set afterwards, because setting it
+        ' closes a modal dialog at once.
+        If CloseWizard() Then DialogResult = DialogResult.Cancel
     End Sub
 
     Protected Overridable Sub FinishPressed()

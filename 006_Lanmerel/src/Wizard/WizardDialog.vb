@@ -268,9 +268,8 @@ Public Class WizardDialog
     End Sub
 
     Public Overridable Sub SetErrorMessage(ByVal newErrorMessage As String)
-        ' The unchanged check compares the text literally.
-        If (errorMessage Is Nothing And newErrorMessage Is Nothing Or _
-          (Not (errorMessage Is Nothing) And String.Equals(errorMessage, newErrorMessage))) Then
+        ' The unchanged check compares the text literally; two Nothings count as unchanged.
+        If (String.Equals(errorMessage, newErrorMessage)) Then
             Return
         End If
         errorMessage = newErrorMessage

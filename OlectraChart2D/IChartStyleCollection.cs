@@ -2,24 +2,24 @@ namespace OlectraChart2D
 {
 
   [System.Runtime.InteropServices.ComImport()]
-  [System.Runtime.InteropServices.InterfaceType(((System.Int16)(2)))]
-  [System.Runtime.InteropServices.TypeLibType(((System.Int16)(16)))]
+  [System.Runtime.InteropServices.InterfaceType(2)]
+  [System.Runtime.InteropServices.TypeLibType(16)]
   [System.Runtime.InteropServices.Guid("D86FB468-2743-11CF-A641-E996DF2C9318")]
   public interface IChartStyleCollection
   {
-    [System.Runtime.InteropServices.DispId(((System.Int32)(0)))]
+    [System.Runtime.InteropServices.DispId(0)]
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
-    [System.Runtime.InteropServices.TypeLibFunc(((System.Int16)(64)))]
+    [System.Runtime.InteropServices.TypeLibFunc(64)]
     [System.Runtime.CompilerServices.MethodImpl((System.Runtime.CompilerServices.MethodImplOptions.InternalCall | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig))]
     OlectraChart2D.ChartStyle get__Item([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
-    [System.Runtime.InteropServices.DispId(((System.Int32)(3)))]
+    [System.Runtime.InteropServices.DispId(3)]
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
     [System.Runtime.CompilerServices.MethodImpl((System.Runtime.CompilerServices.MethodImplOptions.InternalCall | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig))]
     OlectraChart2D.ChartStyle Add([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] [System.Runtime.InteropServices.Optional] object Before);
-    [System.Runtime.InteropServices.DispId(((System.Int32)(4)))]
+    [System.Runtime.InteropServices.DispId(4)]
     [System.Runtime.CompilerServices.MethodImpl((System.Runtime.CompilerServices.MethodImplOptions.InternalCall | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig))]
     bool Remove([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
-    [System.Runtime.InteropServices.DispId(((System.Int32)(6)))]
+    [System.Runtime.InteropServices.DispId(6)]
     [System.Runtime.CompilerServices.MethodImpl((System.Runtime.CompilerServices.MethodImplOptions.InternalCall | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig))]
     void RemoveAll();
   }

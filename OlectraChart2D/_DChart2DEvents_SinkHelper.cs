@@ -35,75 +35,75 @@ namespace OlectraChart2D
             if(m_DblClickDelegate != null)
                 m_DblClickDelegate();
         }
-        public void Error(short a, ref string b, int c, string d, string e, int f, ref bool g)
+        public void Error(short number, ref string description, int scode, string source, string helpFile, int helpContext, ref bool cancelDisplay)
         {
             if(m_ErrorDelegate != null)
-                m_ErrorDelegate(a, ref b, c, d, e, f, ref g);
+                m_ErrorDelegate(number, ref description, scode, source, helpFile, helpContext, ref cancelDisplay);
         }
-        public void KeyDown(ref short a, short b)
+        public void KeyDown(ref short keyCode, short shift)
         {
             if(m_KeyDownDelegate != null)
-                m_KeyDownDelegate(ref a, b);
+                m_KeyDownDelegate(ref keyCode, shift);
         }
-        public void KeyPress(ref short a)
+        public void KeyPress(ref short keyAscii)
         {
             if(m_KeyPressDelegate != null)
-                m_KeyPressDelegate(ref a);
+                m_KeyPressDelegate(ref keyAscii);
         }
-        public void KeyUp(ref short a, short b)
+        public void KeyUp(ref short keyCode, short shift)
         {
             if(m_KeyUpDelegate != null)
-                m_KeyUpDelegate(ref a, b);
+                m_KeyUpDelegate(ref keyCode, shift);
         }
-        public void MouseDown(short a, short b, int c, int d)
+        public void MouseDown(short button, short shift, int x, int y)
         {
             if(m_MouseDownDelegate != null)
-                m_MouseDownDelegate(a, b, c, d);
+                m_MouseDownDelegate(button, shift, x, y);
         }
-        public void MouseMove(short a, short b, int c, int d)
+        public void MouseMove(short button, short shift, int x, int y)
         {
             if(m_MouseMoveDelegate != null)
-                m_MouseMoveDelegate(a, b, c, d);
+                m_MouseMoveDelegate(button, shift, x, y);
         }
-        public void MouseUp(short a, short b, int c, int d)
+        public void MouseUp(short button, short shift, int x, int y)
         {
             if(m_MouseUpDelegate != null)
-                m_MouseUpDelegate(a, b, c, d);
+                m_MouseUpDelegate(button, shift, x, y);
         }
         public void ModifyEnd()
         {
             if(m_ModifyEndDelegate != null)
                 m_ModifyEndDelegate();
         }
-        public void ModifyStart(ref bool a)
+        public void ModifyStart(ref bool isOK)
         {
             if(m_ModifyStartDelegate != null)
-                m_ModifyStartDelegate(ref a);
+                m_ModifyStartDelegate(ref isOK);
         }
-        public void PlotAreaModify(bool a, ref int b, ref int c, ref int d, ref int e, ref bool f)
+        public void PlotAreaModify(bool isReset, ref int left, ref int right, ref int top, ref int bottom, ref bool isOK)
         {
             if(m_PlotAreaModifyDelegate != null)
-                m_PlotAreaModifyDelegate(a, ref b, ref c, ref d, ref e, ref f);
+                m_PlotAreaModifyDelegate(isReset, ref left, ref right, ref top, ref bottom, ref isOK);
         }
-        public void View3DModify(ref int a, ref int b, ref bool c)
+        public void View3DModify(ref int rotation, ref int elevation, ref bool isOK)
         {
             if(m_View3DModifyDelegate != null)
-                m_View3DModifyDelegate(ref a, ref b, ref c);
+                m_View3DModifyDelegate(ref rotation, ref elevation, ref isOK);
         }
-        public void Resize(int a, int b)
+        public void Resize(int width, int height)
         {
             if(m_ResizeDelegate != null)
-                m_ResizeDelegate(a, b);
+                m_ResizeDelegate(width, height);
         }
-        public void Repaint(int a, int b, int c, int d, int e)
+        public void Repaint(int hdc, int left, int top, int width, int height)
         {
             if(m_RepaintDelegate != null)
-                m_RepaintDelegate(a, b, c, d, e);
+                m_RepaintDelegate(hdc, left, top, width, height);
         }
-        public void ZoomAxisModify(ref double a, ref double b, ref double c, ref double d, ref double e, ref double f, ref bool g)
+        public void ZoomAxisModify(ref double xAxisMin, ref double xAxisMax, ref double yAxisMin, ref double yAxisMax, ref double y2AxisMin, ref double y2AxisMax, ref bool isOK)
         {
             if(m_ZoomAxisModifyDelegate != null)
-                m_ZoomAxisModifyDelegate(ref a, ref b, ref c, ref d, ref e, ref f, ref g);
+                m_ZoomAxisModifyDelegate(ref xAxisMin, ref xAxisMax, ref yAxisMin, ref yAxisMax, ref y2AxisMin, ref y2AxisMax, ref isOK);
         }
         #endregion
 

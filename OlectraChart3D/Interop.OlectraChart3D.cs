@@ -568,8 +568,6 @@ namespace OlectraChart3D
         oc3dFormatMetafile = 2,
         oc3dFormatEnhMetafile = 3,
         oc3dFormatStandardMetafile = 4,
-        olBMP = oc3dFormatBitmap,
-        olEMF = oc3dFormatEnhMetafile,
     }
     
     

@@ -318,12 +318,12 @@ Partial Public Class R2ChartPanel
         Select Case e.Button.Tag
             Case "ChartSave"
                 If Me.ChartSaveBmpDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    Chart3D.DrawToFile(Me.ChartSaveBmpDialog.FileName, OlectraChart3D.FormatConstants.olBMP)
+                    Chart3D.DrawToFile(Me.ChartSaveBmpDialog.FileName, OlectraChart3D.FormatConstants.oc3dFormatBitmap)
                 End If
 
             Case "ChartCopy"
 
-                Chart3D.CopyToClipboard(OlectraChart3D.FormatConstants.olBMP)
+                Chart3D.CopyToClipboard(OlectraChart3D.FormatConstants.oc3dFormatBitmap)
 
             Case "ChartRotate"
                 Me._mouseType = MouseType.ROTATE
@@ -374,13 +374,13 @@ Partial Public Class R2ChartPanel
 
     Private Sub ChartSaveItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartSaveItem1.Click
         If Me.ChartSaveBmpDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Chart3D.DrawToFile(Me.ChartSaveBmpDialog.FileName, OlectraChart3D.FormatConstants.olBMP)
+            Chart3D.DrawToFile(Me.ChartSaveBmpDialog.FileName, OlectraChart3D.FormatConstants.oc3dFormatBitmap)
         End If
     End Sub
     Private Sub ChartSaveItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartSaveItem2.Click
 
         If Me.ChartSaveEmfDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Chart3D.DrawToFile(Me.ChartSaveEmfDialog.FileName, OlectraChart3D.FormatConstants.olEMF)
+            Chart3D.DrawToFile(Me.ChartSaveEmfDialog.FileName, OlectraChart3D.FormatConstants.oc3dFormatEnhMetafile)
         End If
     End Sub
 
@@ -388,13 +388,13 @@ Partial Public Class R2ChartPanel
 
     Private Sub ChartCopyItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartCopyItem1.Click
 
-        Chart3D.CopyToClipboard(OlectraChart3D.FormatConstants.olBMP)
+        Chart3D.CopyToClipboard(OlectraChart3D.FormatConstants.oc3dFormatBitmap)
 
     End Sub
 
     Private Sub ChartCopyItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartCopyItem2.Click
 
-        Chart3D.CopyToClipboard(OlectraChart3D.FormatConstants.olEMF)
+        Chart3D.CopyToClipboard(OlectraChart3D.FormatConstants.oc3dFormatEnhMetafile)
 
     End Sub
 

@@ -65,12 +65,12 @@ namespace OlectraChartStandIn
 
         public bool DrawToFile(string FileName, FormatConstants Format)
         {
-            return DrawToFile(FileName, Format == FormatConstants.olBMP);
+            return DrawToFile(FileName, Format == FormatConstants.oc3dFormatBitmap);
         }
 
         public bool CopyToClipboard(FormatConstants Format)
         {
-            return CopyToClipboard(Format == FormatConstants.olBMP);
+            return CopyToClipboard(Format == FormatConstants.oc3dFormatBitmap);
         }
 
         public void CallAction(ActionConstants Action, int XCoord, int YCoord)

@@ -539,16 +539,14 @@ namespace AxOlectraChart2D {
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("Load", AxHost.ActiveXInvokeKind.MethodInvoke);
-            bool returnValue = ocx.Load(fileName);
-            return returnValue;
+            return ocx.Load(fileName);
         }
 
         public virtual bool Save(string fileName)
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("Save", AxHost.ActiveXInvokeKind.MethodInvoke);
-            bool returnValue = ocx.Save(fileName);
-            return returnValue;
+            return ocx.Save(fileName);
         }
 
         public virtual void CallAction(OlectraChart2D.ActionConstants action, int xCoord, int yCoord)
@@ -562,72 +560,63 @@ namespace AxOlectraChart2D {
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("DrawToDC", AxHost.ActiveXInvokeKind.MethodInvoke);
-            bool returnValue = ocx.DrawToDC(hdc, format, scale, left, top, width, height);
-            return returnValue;
+            return ocx.DrawToDC(hdc, format, scale, left, top, width, height);
         }
 
         public virtual bool PrintChart(OlectraChart2D.FormatConstants format, OlectraChart2D.ScaleConstants scale, int left, int top, int width, int height)
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("PrintChart", AxHost.ActiveXInvokeKind.MethodInvoke);
-            bool returnValue = ocx.PrintChart(format, scale, left, top, width, height);
-            return returnValue;
+            return ocx.PrintChart(format, scale, left, top, width, height);
         }
 
         public virtual bool CopyToClipboard(OlectraChart2D.FormatConstants format)
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("CopyToClipboard", AxHost.ActiveXInvokeKind.MethodInvoke);
-            bool returnValue = ocx.CopyToClipboard(format);
-            return returnValue;
+            return ocx.CopyToClipboard(format);
         }
 
         public virtual bool DrawToFile(string fileName, OlectraChart2D.FormatConstants format)
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("DrawToFile", AxHost.ActiveXInvokeKind.MethodInvoke);
-            bool returnValue = ocx.DrawToFile(fileName, format);
-            return returnValue;
+            return ocx.DrawToFile(fileName, format);
         }
 
         public virtual bool ShowChartEditorElement(short element, bool show)
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("ShowChartEditorElement", AxHost.ActiveXInvokeKind.MethodInvoke);
-            bool returnValue = ocx.ShowChartEditorElement(element, show);
-            return returnValue;
+            return ocx.ShowChartEditorElement(element, show);
         }
 
         public virtual bool IsChartEditorElementVisible(short element)
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("IsChartEditorElementVisible", AxHost.ActiveXInvokeKind.MethodInvoke);
-            bool returnValue = ocx.IsChartEditorElementVisible(element);
-            return returnValue;
+            return ocx.IsChartEditorElementVisible(element);
         }
 
-        public virtual bool LoadURL(string uRLName)
+        public virtual bool LoadURL(string urlName)
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("LoadURL", AxHost.ActiveXInvokeKind.MethodInvoke);
-            bool returnValue = ocx.LoadURL(uRLName);
-            return returnValue;
+            return ocx.LoadURL(urlName);
         }
 
         public virtual bool SaveImageAsJpeg(string fileName, int quality, bool grayScale, bool optimizeCompression, bool progressiveJpeg)
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("SaveImageAsJpeg", AxHost.ActiveXInvokeKind.MethodInvoke);
-            bool returnValue = ocx.SaveImageAsJpeg(fileName, quality, grayScale, optimizeCompression, progressiveJpeg);
-            return returnValue;
+            return ocx.SaveImageAsJpeg(fileName, quality, grayScale, optimizeCompression, progressiveJpeg);
         }
 
         public virtual bool SaveImageAsPng(string fileName, bool interlace)
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("SaveImageAsPng", AxHost.ActiveXInvokeKind.MethodInvoke);
-            bool returnValue = ocx.SaveImageAsPng(fileName, interlace);
-            return returnValue;
+            return ocx.SaveImageAsPng(fileName, interlace);
         }
 
         public virtual void AboutBox()

@@ -430,13 +430,13 @@ namespace AxOlectraChart3D
 			return this.ocx.IsChartEditorElementVisible(element);
 		}
 
-		public virtual bool LoadURL(string uRLName)
+		public virtual bool LoadURL(string urlName)
 		{
 			if (this.ocx == null)
 			{
 				throw new AxHost.InvalidActiveXStateException("LoadURL", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			return this.ocx.LoadURL(uRLName);
+			return this.ocx.LoadURL(urlName);
 		}
 
 		public virtual bool SaveImageAsJpeg(string fileName, int quality, bool grayScale, bool optimizeCompression, bool progressiveJpeg)

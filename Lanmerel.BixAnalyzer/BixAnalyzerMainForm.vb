@@ -260,7 +260,7 @@ Public Class BixAnalyzerMainForm
 
 
     Private Sub EOD(ByVal data As AnalyzedData)
-        Dim wizard As AnalyzeWizardForm = New EODWizard2.EODWizard(data)
+        Dim wizard As AnalyzeWizardForm = New EODWizard.EODWizard(data)
 
         If wizard.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             ' The executor gets the wizard's data, not the field, and the result comes back only

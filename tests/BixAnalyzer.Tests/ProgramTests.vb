@@ -9,7 +9,7 @@ Public Class ProgramTests
     Public Sub EODWizardMakesAFactorOfEachDataItemInTheOpenedFile()
         Dim data As New AnalyzedData()
         data.BIX_pp = New MelnevikOpener().Open(WriteBix({"yield", "heat"}, {New Double() {1, Double.NaN, 3}, New Double() {7, 8, 9}}))
-        Using wizard As New Lanmerel.BixAnalyzer.EODWizard2.EODWizard(data)
+        Using wizard As New Lanmerel.BixAnalyzer.EODWizard.EODWizard(data)
             wizard.Show()
             ' Target, periods, current day: check heat there and leave, then uncheck it and leave.
             Dim buttons As Control.ControlCollection = Find(Of Button)(Find(Of Gui.Wizard.Wizard)(wizard)).Parent.Controls

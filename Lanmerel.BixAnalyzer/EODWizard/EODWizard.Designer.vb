@@ -1,6 +1,6 @@
 Imports Lanmerel.BixAnalyzer.PresenterController
 
-Namespace EODWizard2
+Namespace EODWizard
 Partial Class EODWizard
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

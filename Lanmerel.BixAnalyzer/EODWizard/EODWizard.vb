@@ -4,7 +4,7 @@ Imports Lanmerel.Melnevik.Schema30
 Imports OlectraChart2D
 Imports OlectraChart2D.ChartElement
 
-Namespace EODWizard2
+Namespace EODWizard
 Public Class EODWizard
     Inherits AnalyzeWizardForm
 

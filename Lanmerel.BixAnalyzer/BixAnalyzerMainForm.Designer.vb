@@ -30,16 +30,16 @@ Partial Class BixAnalyzerMainForm
     Private WithEvents SelectedFactorsButton As System.Windows.Forms.ToolBarButton
     Private WithEvents ErrorProvider As System.Windows.Forms.ErrorProvider
     Private WithEvents MainMenu As System.Windows.Forms.MainMenu
-    Private WithEvents MenuItem1 As System.Windows.Forms.MenuItem
-    Private WithEvents MenuItem2 As System.Windows.Forms.MenuItem
-    Private WithEvents MenuItem3 As System.Windows.Forms.MenuItem
-    Private WithEvents MenuItem4 As System.Windows.Forms.MenuItem
+    Private WithEvents FileMenuItem As System.Windows.Forms.MenuItem
+    Private WithEvents OpenMelnevikMenuItem As System.Windows.Forms.MenuItem
+    Private WithEvents OpenAnalyzedDataMenuItem As System.Windows.Forms.MenuItem
+    Private WithEvents SaveAnalyzedDataMenuItem As System.Windows.Forms.MenuItem
     Private WithEvents Panel1 As System.Windows.Forms.Panel
     Private WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
     Private WithEvents MenuItem6 As System.Windows.Forms.MenuItem
-    Private WithEvents MenuItem5 As System.Windows.Forms.MenuItem
+    Private WithEvents SaveAsAnalyzedDataMenuItem As System.Windows.Forms.MenuItem
     Private WithEvents MenuItem7 As System.Windows.Forms.MenuItem
-    Private WithEvents MenuItem8 As System.Windows.Forms.MenuItem
+    Private WithEvents ExitMenuItem As System.Windows.Forms.MenuItem
     Private WithEvents R2ChartPanel1 As Lanmerel.BixAnalyzer.R2ChartPanel
     Private WithEvents InformationPanel1 As Lanmerel.BixAnalyzer.InformationPanel
     Private WithEvents TabPage4 As System.Windows.Forms.TabPage
@@ -57,14 +57,14 @@ Partial Class BixAnalyzerMainForm
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(BixAnalyzerMainForm))
         Me.MainMenu = New System.Windows.Forms.MainMenu(Me.components)
-        Me.MenuItem1 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem2 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem3 = New System.Windows.Forms.MenuItem()
+        Me.FileMenuItem = New System.Windows.Forms.MenuItem()
+        Me.OpenMelnevikMenuItem = New System.Windows.Forms.MenuItem()
+        Me.OpenAnalyzedDataMenuItem = New System.Windows.Forms.MenuItem()
         Me.MenuItem6 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem4 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem5 = New System.Windows.Forms.MenuItem()
+        Me.SaveAnalyzedDataMenuItem = New System.Windows.Forms.MenuItem()
+        Me.SaveAsAnalyzedDataMenuItem = New System.Windows.Forms.MenuItem()
         Me.MenuItem7 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem8 = New System.Windows.Forms.MenuItem()
+        Me.ExitMenuItem = New System.Windows.Forms.MenuItem()
         Me.ToolBar = New System.Windows.Forms.ToolBar()
         Me.OpenMelnevikButton = New System.Windows.Forms.ToolBarButton()
         Me.OpenAnalyzedDataButton = New System.Windows.Forms.ToolBarButton()
@@ -102,52 +102,52 @@ Partial Class BixAnalyzerMainForm
         '
         'MainMenu
         '
-        Me.MainMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem1})
+        Me.MainMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.FileMenuItem})
         '
-        'MenuItem1
+        'FileMenuItem
         '
-        Me.MenuItem1.Index = 0
-        Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem2, Me.MenuItem3, Me.MenuItem6, Me.MenuItem4, Me.MenuItem5, Me.MenuItem7, Me.MenuItem8})
-        Me.MenuItem1.Text = "ファイル(&F)"
+        Me.FileMenuItem.Index = 0
+        Me.FileMenuItem.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.OpenMelnevikMenuItem, Me.OpenAnalyzedDataMenuItem, Me.MenuItem6, Me.SaveAnalyzedDataMenuItem, Me.SaveAsAnalyzedDataMenuItem, Me.MenuItem7, Me.ExitMenuItem})
+        Me.FileMenuItem.Text = "ファイル(&F)"
         '
-        'MenuItem2
+        'OpenMelnevikMenuItem
         '
-        Me.MenuItem2.Index = 0
-        Me.MenuItem2.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftO
-        Me.MenuItem2.Text = "BIX-ppファイルを開く"
+        Me.OpenMelnevikMenuItem.Index = 0
+        Me.OpenMelnevikMenuItem.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftO
+        Me.OpenMelnevikMenuItem.Text = "BIX-ppファイルを開く"
         '
-        'MenuItem3
+        'OpenAnalyzedDataMenuItem
         '
-        Me.MenuItem3.Index = 1
-        Me.MenuItem3.Shortcut = System.Windows.Forms.Shortcut.CtrlO
-        Me.MenuItem3.Text = "解析データを開く(&O)"
+        Me.OpenAnalyzedDataMenuItem.Index = 1
+        Me.OpenAnalyzedDataMenuItem.Shortcut = System.Windows.Forms.Shortcut.CtrlO
+        Me.OpenAnalyzedDataMenuItem.Text = "解析データを開く(&O)"
         '
         'MenuItem6
         '
         Me.MenuItem6.Index = 2
         Me.MenuItem6.Text = "-"
         '
-        'MenuItem4
+        'SaveAnalyzedDataMenuItem
         '
-        Me.MenuItem4.Index = 3
-        Me.MenuItem4.Shortcut = System.Windows.Forms.Shortcut.CtrlS
-        Me.MenuItem4.Text = "解析データを保存(&S)"
+        Me.SaveAnalyzedDataMenuItem.Index = 3
+        Me.SaveAnalyzedDataMenuItem.Shortcut = System.Windows.Forms.Shortcut.CtrlS
+        Me.SaveAnalyzedDataMenuItem.Text = "解析データを保存(&S)"
         '
-        'MenuItem5
+        'SaveAsAnalyzedDataMenuItem
         '
-        Me.MenuItem5.Index = 4
-        Me.MenuItem5.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftS
-        Me.MenuItem5.Text = "解析データを別の名前で保存"
+        Me.SaveAsAnalyzedDataMenuItem.Index = 4
+        Me.SaveAsAnalyzedDataMenuItem.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftS
+        Me.SaveAsAnalyzedDataMenuItem.Text = "解析データを別の名前で保存"
         '
         'MenuItem7
         '
         Me.MenuItem7.Index = 5
         Me.MenuItem7.Text = "-"
         '
-        'MenuItem8
+        'ExitMenuItem
         '
-        Me.MenuItem8.Index = 6
-        Me.MenuItem8.Text = "終了(&X)"
+        Me.ExitMenuItem.Index = 6
+        Me.ExitMenuItem.Text = "終了(&X)"
         '
         'ToolBar
         '

@@ -33,7 +33,7 @@ Public Class BixAnalyzerMainForm
     End Sub
 
 
-    Private Sub ToolBar1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar.ButtonClick
+    Private Sub ToolBar_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar.ButtonClick
         ' These cases must match the Tag strings set in the designer. The separator has no tag, so
         ' clicking it does nothing.
         Select Case e.Button.Tag
@@ -282,23 +282,23 @@ Public Class BixAnalyzerMainForm
         End If
     End Sub
 
-    Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+    Private Sub OpenMelnevikMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenMelnevikMenuItem.Click
         OpenMelnevik()
     End Sub
 
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+    Private Sub OpenAnalyzedDataMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenAnalyzedDataMenuItem.Click
         OpenAnalyzedData()
     End Sub
 
-    Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
+    Private Sub SaveAnalyzedDataMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAnalyzedDataMenuItem.Click
         SaveAnalyzedData()
     End Sub
 
-    Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
+    Private Sub SaveAsAnalyzedDataMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsAnalyzedDataMenuItem.Click
         SaveAsAnalyzedData()
     End Sub
 
-    Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
+    Private Sub ExitMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
         Me.Close()
     End Sub
 

@@ -32,10 +32,10 @@ Partial Class R2ChartPanel
     Private WithEvents ChartZoomButton As System.Windows.Forms.ToolBarButton
     Private WithEvents ChartSaveMenu As System.Windows.Forms.ContextMenu
     Private WithEvents ChartCopyMenu As System.Windows.Forms.ContextMenu
-    Private WithEvents ChartSaveItem1 As System.Windows.Forms.MenuItem
-    Private WithEvents ChartSaveItem2 As System.Windows.Forms.MenuItem
-    Private WithEvents ChartCopyItem1 As System.Windows.Forms.MenuItem
-    Private WithEvents ChartCopyItem2 As System.Windows.Forms.MenuItem
+    Private WithEvents ChartSaveBmpItem As System.Windows.Forms.MenuItem
+    Private WithEvents ChartSaveEmfItem As System.Windows.Forms.MenuItem
+    Private WithEvents ChartCopyBmpItem As System.Windows.Forms.MenuItem
+    Private WithEvents ChartCopyEmfItem As System.Windows.Forms.MenuItem
     Private WithEvents ChartSaveBmpDialog As System.Windows.Forms.SaveFileDialog
     Private WithEvents ChartSaveEmfDialog As System.Windows.Forms.SaveFileDialog
     Private WithEvents ChartControlToolBar As System.Windows.Forms.ToolBar
@@ -77,12 +77,12 @@ Partial Class R2ChartPanel
         Me.ChartControlToolBar = New System.Windows.Forms.ToolBar()
         Me.ChartSaveButton = New System.Windows.Forms.ToolBarButton()
         Me.ChartSaveMenu = New System.Windows.Forms.ContextMenu()
-        Me.ChartSaveItem1 = New System.Windows.Forms.MenuItem()
-        Me.ChartSaveItem2 = New System.Windows.Forms.MenuItem()
+        Me.ChartSaveBmpItem = New System.Windows.Forms.MenuItem()
+        Me.ChartSaveEmfItem = New System.Windows.Forms.MenuItem()
         Me.ChartCopyButton = New System.Windows.Forms.ToolBarButton()
         Me.ChartCopyMenu = New System.Windows.Forms.ContextMenu()
-        Me.ChartCopyItem1 = New System.Windows.Forms.MenuItem()
-        Me.ChartCopyItem2 = New System.Windows.Forms.MenuItem()
+        Me.ChartCopyBmpItem = New System.Windows.Forms.MenuItem()
+        Me.ChartCopyEmfItem = New System.Windows.Forms.MenuItem()
         Me.ToolBarButton3 = New System.Windows.Forms.ToolBarButton()
         Me.ChartRotateButton = New System.Windows.Forms.ToolBarButton()
         Me.ChartMoveButton = New System.Windows.Forms.ToolBarButton()
@@ -325,17 +325,17 @@ Partial Class R2ChartPanel
         '
         'ChartSaveMenu
         '
-        Me.ChartSaveMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.ChartSaveItem1, Me.ChartSaveItem2})
+        Me.ChartSaveMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.ChartSaveBmpItem, Me.ChartSaveEmfItem})
         '
-        'ChartSaveItem1
+        'ChartSaveBmpItem
         '
-        Me.ChartSaveItem1.Index = 0
-        Me.ChartSaveItem1.Text = "ビットマップ形式(.BMP)で保存(&B)"
+        Me.ChartSaveBmpItem.Index = 0
+        Me.ChartSaveBmpItem.Text = "ビットマップ形式(.BMP)で保存(&B)"
         '
-        'ChartSaveItem2
+        'ChartSaveEmfItem
         '
-        Me.ChartSaveItem2.Index = 1
-        Me.ChartSaveItem2.Text = "メタファイル形式(.EMF)で保存(&E)"
+        Me.ChartSaveEmfItem.Index = 1
+        Me.ChartSaveEmfItem.Text = "メタファイル形式(.EMF)で保存(&E)"
         '
         'ChartCopyButton
         '
@@ -348,17 +348,17 @@ Partial Class R2ChartPanel
         '
         'ChartCopyMenu
         '
-        Me.ChartCopyMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.ChartCopyItem1, Me.ChartCopyItem2})
+        Me.ChartCopyMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.ChartCopyBmpItem, Me.ChartCopyEmfItem})
         '
-        'ChartCopyItem1
+        'ChartCopyBmpItem
         '
-        Me.ChartCopyItem1.Index = 0
-        Me.ChartCopyItem1.Text = "ビットマップ形式(.BMP)でコピー(&B)"
+        Me.ChartCopyBmpItem.Index = 0
+        Me.ChartCopyBmpItem.Text = "ビットマップ形式(.BMP)でコピー(&B)"
         '
-        'ChartCopyItem2
+        'ChartCopyEmfItem
         '
-        Me.ChartCopyItem2.Index = 1
-        Me.ChartCopyItem2.Text = "メタファイル形式(.EMF)でコピー(&E)"
+        Me.ChartCopyEmfItem.Index = 1
+        Me.ChartCopyEmfItem.Text = "メタファイル形式(.EMF)でコピー(&E)"
         '
         'ToolBarButton3
         '

@@ -51,7 +51,7 @@ Partial Public Class R2ChartPanel
 
     Public Sub New()
         InitializeComponent()
-        Dim sourcegridCell As SourceGrid2.DataModels.DataModelBase
+        Dim sourcegridDataModel As SourceGrid2.DataModels.DataModelBase
         Dim sourcegridVisualModel As SourceGrid2.VisualModels.Common
         Dim sourcegridVisualModelRight As SourceGrid2.VisualModels.IVisualModel
         Dim sourcegridVisualModelCenter As SourceGrid2.VisualModels.Common
@@ -62,8 +62,8 @@ Partial Public Class R2ChartPanel
         'Grid（表）のデータのセットアップ
         'Grid the setup of the cell
 
-        sourcegridCell = New SourceGrid2.DataModels.DataModelBase(GetType(System.String))
-        sourcegridCell.EnableEdit = False
+        sourcegridDataModel = New SourceGrid2.DataModels.DataModelBase(GetType(System.String))
+        sourcegridDataModel.EnableEdit = False
 
         sourcegridVisualModel = New SourceGrid2.VisualModels.Common()
         sourcegridVisualModel.TextAlignment = SourceLibrary.Drawing.ContentAlignment.MiddleLeft
@@ -75,19 +75,19 @@ Partial Public Class R2ChartPanel
         sourcegridVisualModelCenter = New SourceGrid2.VisualModels.Common()
         sourcegridVisualModelCenter.TextAlignment = SourceLibrary.Drawing.ContentAlignment.MiddleCenter
 
-        Grid(0, 0) = New SourceGrid2.Cells.Real.Cell("戻り日数", sourcegridCell, sourcegridVisualModel)
+        Grid(0, 0) = New SourceGrid2.Cells.Real.Cell("戻り日数", sourcegridDataModel, sourcegridVisualModel)
 
-        Grid(2, 0) = New SourceGrid2.Cells.Real.Cell("平均期間", sourcegridCell, sourcegridVisualModel)
+        Grid(2, 0) = New SourceGrid2.Cells.Real.Cell("平均期間", sourcegridDataModel, sourcegridVisualModel)
 
-        Grid(4, 0) = New SourceGrid2.Cells.Real.Cell("相関係数二乗値", sourcegridCell, sourcegridVisualModel)
+        Grid(4, 0) = New SourceGrid2.Cells.Real.Cell("相関係数二乗値", sourcegridDataModel, sourcegridVisualModel)
 
-        Grid(6, 0) = New SourceGrid2.Cells.Real.Cell("相関の正負", sourcegridCell, sourcegridVisualModel)
+        Grid(6, 0) = New SourceGrid2.Cells.Real.Cell("相関の正負", sourcegridDataModel, sourcegridVisualModel)
 
-        Grid(1, 0) = New SourceGrid2.Cells.Real.Cell(" ", sourcegridCell, sourcegridVisualModelRight)
-        Grid(3, 0) = New SourceGrid2.Cells.Real.Cell(" ", sourcegridCell, sourcegridVisualModelRight)
+        Grid(1, 0) = New SourceGrid2.Cells.Real.Cell(" ", sourcegridDataModel, sourcegridVisualModelRight)
+        Grid(3, 0) = New SourceGrid2.Cells.Real.Cell(" ", sourcegridDataModel, sourcegridVisualModelRight)
         ' The value cell starts as a Double, matching the MaxR2 written to it later.
-        Grid(5, 0) = New SourceGrid2.Cells.Real.Cell(0.0, sourcegridCell, sourcegridVisualModelRight)
-        Grid(7, 0) = New SourceGrid2.Cells.Real.Cell(" ", sourcegridCell, sourcegridVisualModelRight)
+        Grid(5, 0) = New SourceGrid2.Cells.Real.Cell(0.0, sourcegridDataModel, sourcegridVisualModelRight)
+        Grid(7, 0) = New SourceGrid2.Cells.Real.Cell(" ", sourcegridDataModel, sourcegridVisualModelRight)
 
         Grid.AutoSize()
     End Sub
@@ -184,23 +184,23 @@ Partial Public Class R2ChartPanel
         End If
 
         ' This matrix holds R itself. DrawR2Chart squares it, and DrawRChart plots it unchanged.
-        Dim r2 As Double(,) = Me.selectedFactor.RMatrix
-        If IsNothing(r2) Then
+        Dim rMatrix As Double(,) = Me.selectedFactor.RMatrix
+        If IsNothing(rMatrix) Then
             Return
         End If
         Select Case Me._chartType
             Case ChartType.R2
-                DrawR2Chart(r2)
+                DrawR2Chart(rMatrix)
 
                 Exit Select
             Case ChartType.R
 
-                DrawRChart(r2)
+                DrawRChart(rMatrix)
 
                 Exit Select
             Case Else
 
-                DrawPositiveOrNegativeChart(r2)
+                DrawPositiveOrNegativeChart(rMatrix)
 
                 Exit Select
         End Select
@@ -211,7 +211,7 @@ Partial Public Class R2ChartPanel
     ''' <summary>
     ''' Ｚ軸＝相関係数
     ''' </summary>
-    Private Sub DrawR2Chart(ByVal r2 As Double(,))
+    Private Sub DrawR2Chart(ByVal rMatrix As Double(,))
         ' Batching holds redraws until IsBatched goes back to False. Every True needs its matching
         ' False.
         Me.Chart3D.IsBatched = True
@@ -223,17 +223,17 @@ Partial Public Class R2ChartPanel
             Chart3D.ChartArea.Axes.Item(3).Max.Value = 1
         End If
         Chart3D.ChartArea.Axes.Item(3).Min.IsDefault = True
-        Dim hodoi As Integer
-        For hodoi = 0 To MyBase.AnalyzedData.MaxReturnDays
-            Dim heikin As Integer
+        Dim returnDays As Integer
+        For returnDays = 0 To MyBase.AnalyzedData.MaxReturnDays
+            Dim termIndex As Integer
 
-            For heikin = 0 To MyBase.AnalyzedData.MaxAverageTerm - 1
+            For termIndex = 0 To MyBase.AnalyzedData.MaxAverageTerm - 1
                 ' ElevationData is addressed from 1, so each cell sits one row and one column past
                 ' its matrix index. Initialize sizes the grid to match. For example, with
                 ' MaxReturnDays 20 and MaxAverageTerm 10, the grid is 21 by 10, filling Value(1,1)
                 ' to Value(21,10).
-                Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(hodoi + 1, heikin + 1, _
-                   r2(hodoi, heikin) * r2(hodoi, heikin))
+                Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(returnDays + 1, termIndex + 1, _
+                   rMatrix(returnDays, termIndex) * rMatrix(returnDays, termIndex))
                    
             Next
         Next
@@ -246,7 +246,7 @@ Partial Public Class R2ChartPanel
     ''' <summary>
     ''' Ｚ軸＝相関
     ''' </summary>
-    Private Sub DrawRChart(ByVal r2 As Double(,))
+    Private Sub DrawRChart(ByVal rMatrix As Double(,))
         Me.Chart3D.IsBatched = True
 
         '' グラフの最大値設定
@@ -257,14 +257,14 @@ Partial Public Class R2ChartPanel
         End If
         Chart3D.ChartArea.Axes.Item(3).Min.IsDefault = True
 
-        Dim hodoi As Integer
+        Dim returnDays As Integer
 
-        For hodoi = 0 To MyBase.AnalyzedData.MaxReturnDays
-            Dim heikin As Integer
+        For returnDays = 0 To MyBase.AnalyzedData.MaxReturnDays
+            Dim termIndex As Integer
 
-            For heikin = 0 To MyBase.AnalyzedData.MaxAverageTerm - 1
-                Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(hodoi + 1, heikin + 1, _
-                   r2(hodoi, heikin))
+            For termIndex = 0 To MyBase.AnalyzedData.MaxAverageTerm - 1
+                Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(returnDays + 1, termIndex + 1, _
+                   rMatrix(returnDays, termIndex))
             Next
 
         Next
@@ -275,22 +275,22 @@ Partial Public Class R2ChartPanel
     ''' <summary>
     ''' Ｚ軸の正負
     ''' </summary>
-    Private Sub DrawPositiveOrNegativeChart(ByVal r2 As Double(,))
+    Private Sub DrawPositiveOrNegativeChart(ByVal rMatrix As Double(,))
         Chart3D.IsBatched = True
         ' Fixed bounds of -2 to 2 keep the ±1 plateaus inside the axis. DrawR2Chart and DrawRChart
         ' reset both bounds, so these values do not carry over after switching type.
         Chart3D.ChartArea.Axes.Item(3).Max.Value = 2
         Chart3D.ChartArea.Axes.Item(3).Min.Value = -2
 
-        For hodoi As Integer = 0 To MyBase.AnalyzedData.MaxReturnDays
-            For heikin As Integer = 0 To MyBase.AnalyzedData.MaxAverageTerm - 1
+        For returnDays As Integer = 0 To MyBase.AnalyzedData.MaxReturnDays
+            For termIndex As Integer = 0 To MyBase.AnalyzedData.MaxAverageTerm - 1
                 ' Zero, and NaN (whose comparison is False), plot as +1. This agrees with the "+"
                 ' shown in the side table.
-                If r2(hodoi, heikin) < 0 Then
-                    Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(hodoi + 1, heikin + 1, _
+                If rMatrix(returnDays, termIndex) < 0 Then
+                    Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(returnDays + 1, termIndex + 1, _
                       -1)
                 Else
-                    Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(hodoi + 1, heikin + 1, _
+                    Me.Chart3D.ChartGroups.Item(1).ElevationData.set_Value(returnDays + 1, termIndex + 1, _
                       1)
                 End If
             Next
@@ -312,7 +312,7 @@ Partial Public Class R2ChartPanel
 
     End Sub
 
-    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ChartControlToolBar.ButtonClick
+    Private Sub ChartControlToolBar_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ChartControlToolBar.ButtonClick
         ' These strings must match the Tag values set in the designer. Separator buttons have no
         ' Tag and match no case.
         Select Case e.Button.Tag
@@ -331,9 +331,9 @@ Partial Public Class R2ChartPanel
                 ' time. The first argument is the window message, matching the WM_ constants
                 ' above.
                 Chart3D.ActionMaps.RemoveAll()
-                Chart3D.ActionMaps.Add(&H201, 0, 0, 102) ' left down
-                Chart3D.ActionMaps.Add(&H200, 1, 0, 4) ' mouse move
-                Chart3D.ActionMaps.Add(&H205, 2, 0, 11) ' right up
+                Chart3D.ActionMaps.Add(WM_LBUTTONDOWN, 0, 0, 102) ' left down
+                Chart3D.ActionMaps.Add(WM_MOUSEMOVE, MK_LBUTTON, 0, 4) ' mouse move
+                Chart3D.ActionMaps.Add(WM_RBUTTONUP, MK_RBUTTON, 0, 11) ' right up
                 ' The toggle buttons do not exclude each other on their own. Each case unpushes
                 ' the other three.
                 e.Button.Pushed = True
@@ -345,8 +345,8 @@ Partial Public Class R2ChartPanel
                 Me._mouseType = MouseType.MOVE
                 Chart3D.ActionMaps.RemoveAll()
 
-                Chart3D.ActionMaps.Add(&H200, 1, 0, 6) ' mouse move
-                Chart3D.ActionMaps.Add(&H205, 2, 0, 11) ' right up
+                Chart3D.ActionMaps.Add(WM_MOUSEMOVE, MK_LBUTTON, 0, 6) ' mouse move
+                Chart3D.ActionMaps.Add(WM_RBUTTONUP, MK_RBUTTON, 0, 11) ' right up
                 e.Button.Pushed = True
                 Me.ChartRotateButton.Pushed = False
                 Me.ChartZoomButton.Pushed = False
@@ -355,9 +355,9 @@ Partial Public Class R2ChartPanel
             Case "ChartZoom"
                 Me._mouseType = MouseType.ZOOM
                 Chart3D.ActionMaps.RemoveAll()
-                Chart3D.ActionMaps.Add(&H200, 1, 0, 5) ' mouse move
+                Chart3D.ActionMaps.Add(WM_MOUSEMOVE, MK_LBUTTON, 0, 5) ' mouse move
 
-                Chart3D.ActionMaps.Add(&H205, 2, 0, 11) ' right up
+                Chart3D.ActionMaps.Add(WM_RBUTTONUP, MK_RBUTTON, 0, 11) ' right up
                 e.Button.Pushed = True
                 Me.ChartMoveButton.Pushed = False
                 Me.ChartRotateButton.Pushed = False
@@ -372,12 +372,12 @@ Partial Public Class R2ChartPanel
         End Select
     End Sub
 
-    Private Sub ChartSaveItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartSaveItem1.Click
+    Private Sub ChartSaveBmpItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartSaveBmpItem.Click
         If Me.ChartSaveBmpDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Chart3D.DrawToFile(Me.ChartSaveBmpDialog.FileName, OlectraChart3D.FormatConstants.oc3dFormatBitmap)
         End If
     End Sub
-    Private Sub ChartSaveItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartSaveItem2.Click
+    Private Sub ChartSaveEmfItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartSaveEmfItem.Click
 
         If Me.ChartSaveEmfDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Chart3D.DrawToFile(Me.ChartSaveEmfDialog.FileName, OlectraChart3D.FormatConstants.oc3dFormatEnhMetafile)
@@ -386,13 +386,13 @@ Partial Public Class R2ChartPanel
 
 
 
-    Private Sub ChartCopyItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartCopyItem1.Click
+    Private Sub ChartCopyBmpItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartCopyBmpItem.Click
 
         Chart3D.CopyToClipboard(OlectraChart3D.FormatConstants.oc3dFormatBitmap)
 
     End Sub
 
-    Private Sub ChartCopyItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartCopyItem2.Click
+    Private Sub ChartCopyEmfItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartCopyEmfItem.Click
 
         Chart3D.CopyToClipboard(OlectraChart3D.FormatConstants.oc3dFormatEnhMetafile)
 

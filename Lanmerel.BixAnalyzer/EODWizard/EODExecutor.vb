@@ -51,7 +51,7 @@ Public Class EODExecutor
         maxReturnDays = Me.AnalyzedData.MaxReturnDays
         maxAverageTerm = Me.AnalyzedData.MaxAverageTerm
 
-        Dim tmpRMatrix2(maxReturnDays, maxAverageTerm - 1) As Double
+        Dim r2Matrix(maxReturnDays, maxAverageTerm - 1) As Double
         ReDim tRMatrix(AllFactorCount, maxReturnDays, maxAverageTerm - 1)
         ReDim RMatrix(AllFactorCount, maxReturnDays, maxAverageTerm - 1)
         ReDim max(AllFactorCount)
@@ -63,35 +63,35 @@ Public Class EODExecutor
                 progress.Increment(1)
                 If progress.IsAborting Then Exit Sub
 
-                tmpRMatrix2 = Relation(output.Record, factors.Item(n).Record, factorlength, _
+                r2Matrix = Relation(output.Record, factors.Item(n).Record, factorlength, _
                     maxReturnDays, maxAverageTerm)
 
                 For maxi = 0 To maxReturnDays
                     For maxj = 0 To maxAverageTerm - 1
-                        ' tRMatrix keeps the signed r for the sign check, while tmpRMatrix2 is
+                        ' tRMatrix keeps the signed r for the sign check, while r2Matrix is
                         ' squared in place for ranking.
-                        If Not (Double.IsNaN(tmpRMatrix2(maxi, maxj))) Then
-                            tRMatrix(factorNum, maxi, maxj) = tmpRMatrix2(maxi, maxj)
-                            tmpRMatrix2(maxi, maxj) = tmpRMatrix2(maxi, maxj) * tmpRMatrix2(maxi, maxj)
+                        If Not (Double.IsNaN(r2Matrix(maxi, maxj))) Then
+                            tRMatrix(factorNum, maxi, maxj) = r2Matrix(maxi, maxj)
+                            r2Matrix(maxi, maxj) = r2Matrix(maxi, maxj) * r2Matrix(maxi, maxj)
                         Else
                             tRMatrix(factorNum, maxi, maxj) = Double.NaN
                         End If
 
                         ' max starts at 0 and any comparison with NaN is false, so NaN cells never
                         ' win.
-                        If max(n) < tmpRMatrix2(maxi, maxj) Then
+                        If max(n) < r2Matrix(maxi, maxj) Then
                             If Me.AnalyzedData.AllFactor(n).UseCurrentDay Then
                                 dayi(n) = maxi
                                 ' Column j holds window length j + 1.
                                 termi(n) = maxj + 1
-                                max(n) = tmpRMatrix2(maxi, maxj)
+                                max(n) = r2Matrix(maxi, maxj)
                             Else
                                 ' Without UseCurrentDay, lags below MinReturnDays are not
                                 ' eligible.
                                 If maxi >= Me.AnalyzedData.MinReturnDays Then
                                     dayi(n) = maxi
                                     termi(n) = maxj + 1
-                                    max(n) = tmpRMatrix2(maxi, maxj)
+                                    max(n) = r2Matrix(maxi, maxj)
                                 End If
                             End If
                         End If
@@ -118,39 +118,37 @@ Public Class EODExecutor
         End Try
 
         Dim i As Integer
-        Dim tmp As Factor
-        Dim maxi2 As Integer
-        Dim tmpRMatrix3(,) As Double
+        Dim factor As Factor
+        Dim factorRMatrix(,) As Double
         For i = 0 To AllFactorCount - 1
-            tmp = factors.Item(i)
-            maxi2 = tmp.Index
+            factor = factors.Item(i)
             ' Target and current-day factors, and a factor where no cell won, are fixed at lag 0
             ' and window 1.
-            If tmp.Index = Me.AnalyzedData.TargetFactor.Index Then
-                tmp.ReturnDays = 0
-                tmp.AverageTerm = 1
-            ElseIf tmp.UseCurrentDay Or termi(i) = 0 Then
-                tmp.ReturnDays = 0
-                tmp.AverageTerm = 1
+            If factor.Index = Me.AnalyzedData.TargetFactor.Index Then
+                factor.ReturnDays = 0
+                factor.AverageTerm = 1
+            ElseIf factor.UseCurrentDay Or termi(i) = 0 Then
+                factor.ReturnDays = 0
+                factor.AverageTerm = 1
             Else
-                tmp.ReturnDays = dayi(i)
-                tmp.AverageTerm = termi(i)
+                factor.ReturnDays = dayi(i)
+                factor.AverageTerm = termi(i)
             End If
 
             ' A fresh array per factor, because each factor keeps its own RMatrix reference.
-            ReDim tmpRMatrix3(maxReturnDays, maxAverageTerm - 1)
+            ReDim factorRMatrix(maxReturnDays, maxAverageTerm - 1)
 
             For maxi = 0 To maxReturnDays
                 For maxj = 0 To maxAverageTerm - 1
-                    tmpRMatrix3(maxi, maxj) = tRMatrix(i, maxi, maxj)
+                    factorRMatrix(maxi, maxj) = tRMatrix(i, maxi, maxj)
                 Next
             Next
 
-            tmp.MaxR2 = max(i)
-            tmp.RMatrix = tmpRMatrix3
-            tmp.IsPositiveCorrelation = (r(i) Like "正")
-            tmp.MaxR2Average = Lanmerel.BixAnalyzer.AverageCalculator.CalcurateAverage( _
-                tmp.Record, tmp.ReturnDays, tmp.AverageTerm)
+            factor.MaxR2 = max(i)
+            factor.RMatrix = factorRMatrix
+            factor.IsPositiveCorrelation = (r(i) Like "正")
+            factor.MaxR2Average = Lanmerel.BixAnalyzer.AverageCalculator.CalcurateAverage( _
+                factor.Record, factor.ReturnDays, factor.AverageTerm)
         Next
 
         OnAnalyzeFinished(New AnalyzeFinishedEventArgs(Me.AnalyzedData))
@@ -185,9 +183,9 @@ Public Class EODExecutor
                             m = m + 1
                         End If
                     Next
-                    ' R2 takes the last index, not the count. Entries past m are stale and are not
-                    ' read.
-                    resultMatrix(k2, t - 1) = R2(tmpVecA, tmpVecB, m - 1)
+                    ' Correlation takes the last index, not the count. Entries past m are stale and
+                    ' are not read.
+                    resultMatrix(k2, t - 1) = Correlation(tmpVecA, tmpVecB, m - 1)
                 Else
                     resultMatrix(k2, t - 1) = Double.NaN
                 End If
@@ -200,8 +198,8 @@ Public Class EODExecutor
     ''' Returns the signed Pearson r over indexes 0..E using population deviations; the caller
     ''' squares it. a = {1,2,3} with b = {2,4,6} gives 1. Fewer than two pairs give NaN.
     ''' </summary>
-    Private Function R2(ByVal a() As Double, ByVal b() As Double, ByVal E As Integer) As Double
-        If E < 1 Then R2 = Double.NaN : Exit Function
+    Private Function Correlation(ByVal a() As Double, ByVal b() As Double, ByVal E As Integer) As Double
+        If E < 1 Then Correlation = Double.NaN : Exit Function
         Dim i As Integer
         Dim temp As Double, xe As Double, ye As Double, re As Double
         temp = 0 : Dim x2 As Double = 0
@@ -227,10 +225,9 @@ Public Class EODExecutor
 
         ' Zero variance, as with a single point, leaves r undefined.
         If sxx = 0 Or syy = 0 Then
-            R2 = Double.NaN
+            Correlation = Double.NaN
         Else
-            Dim r As Double = re / (sxx * syy)
-            R2 = r
+            Correlation = re / (sxx * syy)
         End If
     End Function
 

@@ -4,15 +4,14 @@ Public MustInherit Class AverageCalculator
         ' Entry i is the mean of the averageTerm values ending returnDays before i. For example,
         ' returnDays 1 and averageTerm 3 start at i=3 averaging 0..2. Earlier entries stay unset.
         For i As Integer = returnDays + averageTerm - 1 To result.Count - 1
-            Dim ave = GetAve2(datas, i - returnDays - averageTerm + 1, averageTerm)
-            result(i) = ave
+            result(i) = GetAverage(datas, i - returnDays - averageTerm + 1, averageTerm)
         Next
 
         Return result
     End Function
 
     '1変量向け
-    Private Shared Function GetAve2(ByVal b As Lanmerel.Collections.DataArray, ByVal S As Integer, ByVal L As Integer) As Double
+    Private Shared Function GetAverage(ByVal b As Lanmerel.Collections.DataArray, ByVal S As Integer, ByVal L As Integer) As Double
         Dim n As Integer
         Dim result As Double
         Dim sum As Double = 0

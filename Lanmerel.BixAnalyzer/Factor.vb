@@ -50,24 +50,24 @@ Public Class Factor
 
         ' The length starts at the last record's whole day plus one and is raised to the
         ' largest whole day seen plus one. Days 0 to 9 in any order give a length of 10.
-        Dim counter As Integer = CInt(Int(melnevik.RecordSet(melnevik.RecordSet.Count - 1).Days + 1))
-        Dim days2 As Integer
+        Dim length As Integer = CInt(Int(melnevik.RecordSet(melnevik.RecordSet.Count - 1).Days + 1))
+        Dim day As Integer
         For Each r As Record In melnevik.RecordSet
-            days2 = CInt(Int(r.Days))
-            If days2 >= counter Then
-                counter = days2 + 1
+            day = CInt(Int(r.Days))
+            If day >= length Then
+                length = day + 1
             End If
         Next
-        Me._record = New Collections.DataArray(counter)
+        Me._record = New Collections.DataArray(length)
         Dim days As Integer
-        For row2 As Integer = 0 To melnevik.RecordSet.Count - 1
+        For row As Integer = 0 To melnevik.RecordSet.Count - 1
             ' Days are truncated to whole numbers, so records on the same whole day write the
             ' same slot and the later row wins.
-            days = CInt(Int(melnevik.RecordSet(row2).Days))
-            For col2 As Integer = 0 To melnevik.RecordSet(row2).ItemCollection.Count - 1
+            days = CInt(Int(melnevik.RecordSet(row).Days))
+            For col As Integer = 0 To melnevik.RecordSet(row).ItemCollection.Count - 1
                 ' Only the first item matching this factor's Index is taken from each record.
-                If melnevik.RecordSet(row2).ItemCollection(col2).Index = Me.Index Then
-                    Me._record.Item(days) = melnevik.RecordSet(row2).ItemCollection(col2).Value2
+                If melnevik.RecordSet(row).ItemCollection(col).Index = Me.Index Then
+                    Me._record.Item(days) = melnevik.RecordSet(row).ItemCollection(col).Value2
                     Exit For
                 End If
             Next
@@ -84,8 +84,7 @@ Public Class Factor
     End Property
     Public Property Name() As String
         Get
-            Dim ret As String = Me._name
-            Return ret
+            Return Me._name
         End Get
         Set(ByVal Value As String)
             Me._name = Value
@@ -93,8 +92,7 @@ Public Class Factor
     End Property
     Public Property Unit() As String
         Get
-            Dim ret As String = Me._unit
-            Return ret
+            Return Me._unit
         End Get
         Set(ByVal Value As String)
             Me._unit = Value
@@ -102,8 +100,7 @@ Public Class Factor
     End Property
     Public Property Comment() As String
         Get
-            Dim ret As String = Me._comment
-            Return ret
+            Return Me._comment
         End Get
         Set(ByVal Value As String)
             Me._comment = Value
@@ -201,24 +198,24 @@ Public Class Factor
         Get
             Try
                 If IsNothing(_rMatrix) Then Return Nothing
-                Dim tmp1(_rMatrix.GetLength(0) - 1) As String
+                Dim rowTexts(_rMatrix.GetLength(0) - 1) As String
                 ' One buffer is reused for every row, which works because Join builds a new
                 ' string each time.
-                Dim tmp2(_rMatrix.GetLength(1) - 1) As String
+                Dim cellTexts(_rMatrix.GetLength(1) - 1) As String
                 For row As Integer = 0 To _rMatrix.GetLength(0) - 1
                     For col As Integer = 0 To _rMatrix.GetLength(1) - 1
                         If Double.IsNaN(_rMatrix(row, col)) Then
-                            tmp2(col) = "*"
+                            cellTexts(col) = "*"
                         Else
                             ' CStr and Double.Parse below both follow the current culture, so
                             ' a file must be read with the same decimal separator it was
                             ' written with.
-                            tmp2(col) = CStr(_rMatrix(row, col))
+                            cellTexts(col) = CStr(_rMatrix(row, col))
                         End If
                     Next
-                    tmp1(row) = Join(tmp2, " ")
+                    rowTexts(row) = Join(cellTexts, " ")
                 Next
-                Return tmp1
+                Return rowTexts
             Catch ex As Exception
                 ' Any failure drops the whole matrix from the output, not just one row.
                 Return Nothing

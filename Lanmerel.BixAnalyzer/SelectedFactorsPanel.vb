@@ -25,8 +25,8 @@ Public Class SelectedFactorsPanel
     End Sub
 
     Protected Overrides Sub Initialize()
-        Dim parameter As FactorCollection = Me.AnalyzedData.SelectedFactor
-        If parameter Is Nothing Then
+        Dim factors As FactorCollection = Me.AnalyzedData.SelectedFactor
+        If factors Is Nothing Then
             ' Keeps only the header row when there are no selected factors.
             Me.Grid.RowsCount = 1
             Return
@@ -41,14 +41,14 @@ Public Class SelectedFactorsPanel
         columnCenter.TextAlignment = SourceLibrary.Drawing.ContentAlignment.MiddleCenter
 
         ' Resetting RowsCount drops the rows from any earlier data.
-        Grid.RowsCount = parameter.Count() + 1
-        For i As Integer = 0 To parameter.Count() - 1
-            grid(i + 1, 0) = New Cell(parameter.Item(i).Name, dataModel)
-            grid(i + 1, 1) = New Cell(parameter.Item(i).ReturnDays, dataModel, columnRight)
-            grid(i + 1, 2) = New Cell(parameter.Item(i).AverageTerm, dataModel, columnRight)
+        Grid.RowsCount = factors.Count() + 1
+        For i As Integer = 0 To factors.Count() - 1
+            grid(i + 1, 0) = New Cell(factors.Item(i).Name, dataModel)
+            grid(i + 1, 1) = New Cell(factors.Item(i).ReturnDays, dataModel, columnRight)
+            grid(i + 1, 2) = New Cell(factors.Item(i).AverageTerm, dataModel, columnRight)
             ' MaxR2 is the squared value, so column 4 shows the sign.
-            grid(i + 1, 3) = New Cell(parameter.Item(i).MaxR2, dataModel, columnRight)
-            If parameter.Item(i).IsPositiveCorrelation Then
+            grid(i + 1, 3) = New Cell(factors.Item(i).MaxR2, dataModel, columnRight)
+            If factors.Item(i).IsPositiveCorrelation Then
                 grid(i + 1, 4) = New Cell("+", dataModel, columnCenter)
             Else
                 grid(i + 1, 4) = New Cell("-", dataModel, columnCenter)

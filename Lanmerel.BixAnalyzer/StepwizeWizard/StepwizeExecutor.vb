@@ -139,17 +139,17 @@ Namespace StepwizeWizard
                     list.Add(allFactors(i))
                 End If
             Next
-            Dim allIndepedents(list.Count - 1) As Factor
+            Dim allIndependents(list.Count - 1) As Factor
 
-            For i = 0 To allIndepedents.Length - 1
-                allIndepedents(i) = CType(list.Item(i), Factor)
+            For i = 0 To allIndependents.Length - 1
+                allIndependents(i) = CType(list.Item(i), Factor)
             Next
 
-            Yoko = allIndepedents.Length
+            Yoko = allIndependents.Length
 
             For i = 0 To Tate - 1
                 For j = 0 To Yoko - 1
-                    x(i + 1, j + 1) = allIndepedents(j).MaxR2Average.Item(i)
+                    x(i + 1, j + 1) = allIndependents(j).MaxR2Average.Item(i)
                 Next j
                 x(i + 1, Yoko + 1) = output(i)
             Next
@@ -200,9 +200,9 @@ Namespace StepwizeWizard
 
                 If NumberX(For1) <> "" Then
                     ' NumberX holds 1-based column numbers, so subtracting 1 gives the position in
-                    ' allIndepedents. Empty entries are skipped.
+                    ' allIndependents. Empty entries are skipped.
                     indexValue = Int(CDbl(NumberX(For1))) - 1
-                    variables.Add(allIndepedents(indexValue))
+                    variables.Add(allIndependents(indexValue))
                 End If
 
             Next
@@ -460,7 +460,7 @@ FMI1:
 
         Private Sub ENTER()
             MXX = MXX + 1
-            CHENGEMXENTER()
+            CHANGEMXENTER()
             BEATON()
             If MXX <> NX Then GoTo ENTE3
             ' Once every candidate has entered, the full model's residual share over its degrees
@@ -473,7 +473,7 @@ ENTE3:
             NSTEP = NSTEP + 1
         End Sub
 
-        Private Sub CHENGEMXENTER()
+        Private Sub CHANGEMXENTER()
             ' MX(1..MXX) holds the entered variables and MX(MXX+1..NX) holds the candidates.
             ' Adjacent swaps move IP into slot MXX and keep the others in order.
             If MX(CInt(MXX)) = IP Then Exit Sub
@@ -541,13 +541,13 @@ BEA3:
                 Next IP
                 JP1 = 1
                 JP2 = MXX
-                Label26090()
+                RHOPRN()
                 JP1 = 0
                 JP2 = 0
-                Label26090()
+                RHOPRN()
                 JP1 = MXX + 1
                 JP2 = NX
-                Label26090()
+                RHOPRN()
             Next
 STE3:
 
@@ -599,7 +599,7 @@ STE3:
 
         End Sub
 
-        Private Sub Label26090()
+        Private Sub RHOPRN()
             For JP = CShort(JP1) To CShort(JP2)
                 For IP = ISS To IE
                     If IP <= MXX Then

@@ -53,7 +53,7 @@ Public Class EODWizard
 
 
 #Region "目的変数決定ページ"
-    Private Sub FactorComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FactorComboBox.SelectedValueChanged
+    Private Sub FactorComboBox_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FactorComboBox.SelectedValueChanged
         Try
             Dim factor As Factor = DirectCast(FactorComboBox.SelectedItem, Factor)
             ' Next stays disabled until a target is chosen.
@@ -84,7 +84,7 @@ Public Class EODWizard
 
 #Region "平均期間決定ページ"
 #Region "グラフの更新"
-    Private Sub maxReturnUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles maxReturnUpDown.ValueChanged, minReturnUpDown.ValueChanged, maxTermUpDown.ValueChanged
+    Private Sub PeriodUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles maxReturnUpDown.ValueChanged, minReturnUpDown.ValueChanged, maxTermUpDown.ValueChanged
         UpdateAverageChart()
     End Sub
 #End Region
@@ -127,7 +127,7 @@ Public Class EODWizard
 #End Region
 
 #Region "当日データを使用する要素の設定"
-    Private Sub CurrentDayPage_ShowFromNext(ByVal sender As Object, ByVal e As System.EventArgs) Handles CurrentDayPage.ShowFromBack, CurrentDayPage.ShowFromNext
+    Private Sub CurrentDayPage_Show(ByVal sender As Object, ByVal e As System.EventArgs) Handles CurrentDayPage.ShowFromBack, CurrentDayPage.ShowFromNext
         currentDayListBox.BeginUpdate()
         currentDayListBox.Items.Clear()
         Dim index As Integer
@@ -148,14 +148,12 @@ Public Class EODWizard
         Chart2D.ChartGroups.Item(1).Data.set_x(1, 1, CDbl(-minReturnUpDown.Value))
     End Sub
 
-    Private Sub CurrentDayPage_CloseFromNext(ByVal sender As Object, ByVal e As Gui.Wizard.PageEventArgs) Handles CurrentDayPage.CloseFromBack, CurrentDayPage.CloseFromNext
-        Dim factors As New FactorCollection()
+    Private Sub CurrentDayPage_Close(ByVal sender As Object, ByVal e As Gui.Wizard.PageEventArgs) Handles CurrentDayPage.CloseFromBack, CurrentDayPage.CloseFromNext
         ' Every listed factor is reset first, so an unchecked one stops using current-day data.
         For Each factor As Factor In currentDayListBox.Items
             factor.UseCurrentDay = False
         Next
         For Each factor As Factor In currentDayListBox.CheckedItems
-            factors.Add(AnalyzedData.AllFactor.GetFactorByIndex(factor.Index))
             factor.UseCurrentDay = True
         Next
     End Sub

@@ -80,9 +80,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property ID() As String
             Get
-                Dim value As String
-                value = Me.__ID
-                Return value
+                Return Me.__ID
             End Get
             Set
                 Me.__ID = value
@@ -92,9 +90,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Name() As String
             Get
-                Dim value As String
-                value = Me.__Name
-                Return value
+                Return Me.__Name
             End Get
             Set
                 Me.__Name = value
@@ -104,9 +100,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property PostAddress() As String
             Get
-                Dim value As String
-                value = Me.__PostAddress
-                Return value
+                Return Me.__PostAddress
             End Get
             Set
                 Me.__PostAddress = value
@@ -116,9 +110,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Phone() As String
             Get
-                Dim value As String
-                value = Me.__Phone
-                Return value
+                Return Me.__Phone
             End Get
             Set
                 Me.__Phone = value
@@ -128,9 +120,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Area() As Double
             Get
-                Dim value As Double
-                value = Me.__Area
-                Return value
+                Return Me.__Area
             End Get
             Set
                 Me.__Area = value
@@ -143,9 +133,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property FAX() As String
             Get
-                Dim value As String
-                value = Me.__FAX
-                Return value
+                Return Me.__FAX
             End Get
             Set
                 Me.__FAX = value
@@ -155,9 +143,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property EmailAddress() As String
             Get
-                Dim value As String
-                value = Me.__EmailAddress
-                Return value
+                Return Me.__EmailAddress
             End Get
             Set
                 Me.__EmailAddress = value
@@ -173,9 +159,7 @@ Namespace Melnevik.Schema20
                 If (Me.__Link Is Nothing) Then
                     Me.__Link = New Link
                 End If
-                Dim value As Link
-                value = Me.__Link
-                Return value
+                Return Me.__Link
             End Get
             Set
                 Me.__Link = value
@@ -188,9 +172,7 @@ Namespace Melnevik.Schema20
                 If (Me.__GISinformation Is Nothing) Then
                     Me.__GISinformation = New GISinformation
                 End If
-                Dim value As GISinformation
-                value = Me.__GISinformation
-                Return value
+                Return Me.__GISinformation
             End Get
             Set
                 Me.__GISinformation = value
@@ -203,9 +185,7 @@ Namespace Melnevik.Schema20
                 If (Me.__Image Is Nothing) Then
                     Me.__Image = New Image
                 End If
-                Dim value As Image
-                value = Me.__Image
-                Return value
+                Return Me.__Image
             End Get
             Set
                 Me.__Image = value
@@ -215,9 +195,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Comment() As String
             Get
-                Dim value As String
-                value = Me.__Comment
-                Return value
+                Return Me.__Comment
             End Get
             Set
                 Me.__Comment = value
@@ -296,9 +274,7 @@ Namespace Melnevik.Schema20
                 If (Me.__Link Is Nothing) Then
                     Me.__Link = New Link
                 End If
-                Dim value As Link
-                value = Me.__Link
-                Return value
+                Return Me.__Link
             End Get
             Set
                 Me.__Link = value
@@ -311,9 +287,7 @@ Namespace Melnevik.Schema20
                 If (Me.__HexHeader Is Nothing) Then
                     Me.__HexHeader = New HexHeader
                 End If
-                Dim value As HexHeader
-                value = Me.__HexHeader
-                Return value
+                Return Me.__HexHeader
             End Get
             Set
                 Me.__HexHeader = value
@@ -326,9 +300,7 @@ Namespace Melnevik.Schema20
                 If (Me.__Base64Header Is Nothing) Then
                     Me.__Base64Header = New Base64Header
                 End If
-                Dim value As Base64Header
-                value = Me.__Base64Header
-                Return value
+                Return Me.__Base64Header
             End Get
             Set
                 Me.__Base64Header = value
@@ -396,9 +368,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property NumberOfItem() As String
             Get
-                Dim value As String
-                value = Me.__NumberOfItem
-                Return value
+                Return Me.__NumberOfItem
             End Get
             Set
                 Me.__NumberOfItem = value
@@ -413,9 +383,7 @@ Namespace Melnevik.Schema20
                 If (Me.__SetCollection Is Nothing) Then
                     Me.__SetCollection = New SetCollection
                 End If
-                Dim value As SetCollection
-                value = Me.__SetCollection
-                Return value
+                Return Me.__SetCollection
             End Get
             Set
                 Me.__SetCollection = value
@@ -469,9 +437,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Index() As Double
             Get
-                Dim value As Double
-                value = Me.__Index
-                Return value
+                Return Me.__Index
             End Get
             Set
                 Me.__Index = value
@@ -482,9 +448,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Name() As String
             Get
-                Dim value As String
-                value = Me.__Name
-                Return value
+                Return Me.__Name
             End Get
             Set
                 Me.__Name = value
@@ -494,9 +458,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Comment() As String
             Get
-                Dim value As String
-                value = Me.__Comment
-                Return value
+                Return Me.__Comment
             End Get
             Set
                 Me.__Comment = value
@@ -547,9 +509,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Name() As String
             Get
-                Dim value As String
-                value = Me.__Name
-                Return value
+                Return Me.__Name
             End Get
             Set
                 Me.__Name = value
@@ -559,9 +519,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property RecordFormat() As String
             Get
-                Dim value As String
-                value = Me.__RecordFormat
-                Return value
+                Return Me.__RecordFormat
             End Get
             Set
                 Me.__RecordFormat = value
@@ -575,9 +533,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Base64() As Byte()
             Get
-                Dim value() As Byte
-                value = Me.__Base64
-                Return value
+                Return Me.__Base64
             End Get
             Set
                 Me.__Base64 = value
@@ -646,9 +602,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property ID() As String
             Get
-                Dim value As String
-                value = Me.__ID
-                Return value
+                Return Me.__ID
             End Get
             Set
                 Me.__ID = value
@@ -661,9 +615,7 @@ Namespace Melnevik.Schema20
                 If (Me.__Plant Is Nothing) Then
                     Me.__Plant = New Plant
                 End If
-                Dim value As Plant
-                value = Me.__Plant
-                Return value
+                Return Me.__Plant
             End Get
             Set
                 Me.__Plant = value
@@ -673,9 +625,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property NumberOfPlant() As Double
             Get
-                Dim value As Double
-                value = Me.__NumberOfPlant
-                Return value
+                Return Me.__NumberOfPlant
             End Get
             Set
                 Me.__NumberOfPlant = value
@@ -686,9 +636,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property PlantingType() As String
             Get
-                Dim value As String
-                value = Me.__PlantingType
-                Return value
+                Return Me.__PlantingType
             End Get
             Set
                 Me.__PlantingType = value
@@ -701,9 +649,7 @@ Namespace Melnevik.Schema20
                 If (Me.__Link Is Nothing) Then
                     Me.__Link = New Link
                 End If
-                Dim value As Link
-                value = Me.__Link
-                Return value
+                Return Me.__Link
             End Get
             Set
                 Me.__Link = value
@@ -716,9 +662,7 @@ Namespace Melnevik.Schema20
                 If (Me.__Image Is Nothing) Then
                     Me.__Image = New Image
                 End If
-                Dim value As Image
-                value = Me.__Image
-                Return value
+                Return Me.__Image
             End Get
             Set
                 Me.__Image = value
@@ -728,9 +672,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Comment() As String
             Get
-                Dim value As String
-                value = Me.__Comment
-                Return value
+                Return Me.__Comment
             End Get
             Set
                 Me.__Comment = value
@@ -794,9 +736,7 @@ Namespace Melnevik.Schema20
                 If (Me.__Link Is Nothing) Then
                     Me.__Link = New Link
                 End If
-                Dim value As Link
-                value = Me.__Link
-                Return value
+                Return Me.__Link
             End Get
             Set
                 Me.__Link = value
@@ -809,9 +749,7 @@ Namespace Melnevik.Schema20
                 If (Me.__HexHeader Is Nothing) Then
                     Me.__HexHeader = New HexHeader
                 End If
-                Dim value As HexHeader
-                value = Me.__HexHeader
-                Return value
+                Return Me.__HexHeader
             End Get
             Set
                 Me.__HexHeader = value
@@ -824,9 +762,7 @@ Namespace Melnevik.Schema20
                 If (Me.__Base64Header Is Nothing) Then
                     Me.__Base64Header = New Base64Header
                 End If
-                Dim value As Base64Header
-                value = Me.__Base64Header
-                Return value
+                Return Me.__Base64Header
             End Get
             Set
                 Me.__Base64Header = value
@@ -896,9 +832,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Index() As Double
             Get
-                Dim value As Double
-                value = Me.__Index
-                Return value
+                Return Me.__Index
             End Get
             Set
                 Me.__Index = value
@@ -909,9 +843,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Name() As String
             Get
-                Dim value As String
-                value = Me.__Name
-                Return value
+                Return Me.__Name
             End Get
             Set
                 Me.__Name = value
@@ -921,9 +853,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Unit() As String
             Get
-                Dim value As String
-                value = Me.__Unit
-                Return value
+                Return Me.__Unit
             End Get
             Set
                 Me.__Unit = value
@@ -933,9 +863,7 @@ Namespace Melnevik.Schema20
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property Comment() As String
             Get
-                Dim value As String
-                value = Me.__Comment
-                Return value
+                Return Me.__Comment
             End Get
             Set
                 Me.__Comment = value

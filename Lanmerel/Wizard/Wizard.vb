@@ -11,7 +11,7 @@ Public MustInherit Class Wizard
     ''' </summary>
     Private pages As IList = New ArrayList()
     Private _needsProgressMonitor As Boolean = False
-    Private forcePreviousAndNextButtions As Boolean = False
+    Private forcePreviousAndNextButtons As Boolean = False
     Private _windowTitle As String = Nothing
     Private _control As Control
     Private _container As IWizardContainer
@@ -109,7 +109,7 @@ Public MustInherit Class Wizard
     Public ReadOnly Property NeedsPreviousAndNextButtons() As Object Implements IWizard.NeedsPreviousAndNextButtons
         Get
             ' For example, one page unforced gives False, and two pages give True.
-            Return forcePreviousAndNextButtions Or pages.Count > 1
+            Return forcePreviousAndNextButtons Or pages.Count > 1
         End Get
     End Property
 

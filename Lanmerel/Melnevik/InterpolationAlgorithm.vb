@@ -82,11 +82,11 @@ Namespace Melnevik
 #Region "Interpolation algorithm"
         Private Sub Partition(ByVal partitionIndex As Integer, ByVal startIndex As Integer, ByVal range As Integer)
             With InterpolationCollection
-                Dim partion As Double = .Item(partitionIndex)
-                partion = partion / range
+                Dim share As Double = .Item(partitionIndex)
+                share = share / range
                 Dim index As Integer
                 For index = startIndex To startIndex + range
-                    .Item(index) = partion
+                    .Item(index) = share
                 Next
             End With
         End Sub

@@ -155,9 +155,6 @@ Namespace Melnevik
         ''' throws ArgumentOutOfRangeException.
         ''' </summary>
         Public Overrides Sub Remove(ByVal value As Double)
-            Dim index As Integer
-            For index = 0 To List.Count
-            Next
             List.RemoveAt(IndexOf(value))
         End Sub
 

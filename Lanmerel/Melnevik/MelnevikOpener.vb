@@ -45,7 +45,6 @@ Namespace Melnevik
             Dim _assembly As Assembly = System.Reflection.Assembly.GetExecutingAssembly()
             ' Returns Nothing when no resource of exactly this name is embedded.
             Dim _sreader As Stream = _assembly.GetManifestResourceStream("BIX-pp.xsd")
-            Dim _collection As Xml.Schema.XmlSchemaCollection = New Xml.Schema.XmlSchemaCollection()
 
             ' No ValidationEventHandler is attached, so the first schema error surfaces as an
             ' exception during Deserialize.

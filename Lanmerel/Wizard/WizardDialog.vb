@@ -292,8 +292,7 @@ Public Class WizardDialog
             messageImageLabel.Visible = Not (messageImage Is Nothing)
         Else
             ' error message, always set the message to the error message
-            Dim formattedMessage As String = errorMessage
-            UpdateMessage(formattedMessage)
+            UpdateMessage(errorMessage)
             ' The error icon is set only on the switch into error mode. A new error text while
             ' already in error mode changes only the label text.
             If (Not (showingError)) Then
@@ -344,18 +343,12 @@ Public Class WizardDialog
         If (message Is Nothing) Then
             message = ""
         End If
-        Dim formattedMessage As String
-        If (newImage Is Nothing) Then
-            formattedMessage = message
-        Else
-            formattedMessage = message
-        End If
         messageImage = newImage
         ' While an error is shown, the message and image are only stored. SetErrorMessage shows
         ' them once the error clears.
         If (Not (showingError)) Then
             ' we are not showing an error
-            UpdateMessage(formattedMessage)
+            UpdateMessage(message)
             messageImageLabel.Image = messageImage
             messageImageLabel.Visible = Not (messageImage Is Nothing)
         Else
